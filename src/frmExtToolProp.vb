@@ -1,0 +1,40 @@
+Public Class frmExtToolProp
+    '编辑的项
+    Public EditItem As ListViewItem
+
+    Private Sub frmExtToolProp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        On Error Resume Next
+        Dim TmpToolItem As ToolItem = EditItem.Tag
+
+        Me.Text = TmpToolItem.Name & " 的属性"
+        txtName.Text = TmpToolItem.Name
+        txtDescription.Text = TmpToolItem.Description
+        If Len(TmpToolItem.Arguments) = 0 Then
+            txtFileName.Text = TmpToolItem.FileName
+        Else
+            txtFileName.Text = TmpToolItem.FileName & " " & TmpToolItem.Arguments
+        End If
+        ' The stored type is the list index, so the type values must follow the item order 手动, 自动.
+        cboStartupType.SelectedIndex = TmpToolItem.StartupType
+    End Sub
+
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+        On Error Resume Next
+        Dim TmpToolItem As ToolItem = EditItem.Tag
+        TmpToolItem.StartupType = cboStartupType.SelectedIndex
+
+        ' A failed write is skipped; the list text and OK result still follow.
+        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\External Tools\" & TmpToolItem.Name, "StartupType", TmpToolItem.StartupType, Microsoft.Win32.RegistryValueKind.DWord)
+
+        EditItem.SubItems(3).Text = IIf(TmpToolItem.StartupType = ToolStartupType.Auto, "自动", "手动")
+
+        ' btnOK has no DialogResult of its own; setting it here closes the dialog.
+        Me.DialogResult = Windows.Forms.DialogResult.OK
+    End Sub
+
+    Private Sub frmExtToolProp_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        On Error Resume Next
+        cboStartupType.Focus()
+        TopMost = frmMain.TopMost
+    End Sub
+End Class
