@@ -316,7 +316,7 @@ Partial Public Class frmMain
                     If Confirm = MsgBoxResult.Ok Then
                         ' CreateSubKey opens the Users key, or creates it if absent. Each account
                         ' has a subkey named by its account number.
-                        Dim Root As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\Contoso\QQ2009 登录器\Users")
+                        Dim Root As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\Soul\QQ2009 登录器\Users")
                         For Each Item As ListViewItem In Sel
                             Root.DeleteSubKeyTree(CType(Item.Tag, QQAccount).Account)
                             lvAccounts.Items.Remove(Item)
@@ -399,7 +399,7 @@ Partial Public Class frmMain
             Confirm = MsgBox("确定要删除选定的帐号吗？", MsgBoxStyle.OkCancel + MsgBoxStyle.Question)
         End If
         If Confirm = MsgBoxResult.Ok Then
-            Dim Root As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\Contoso\QQ2009 登录器\Users")
+            Dim Root As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\Soul\QQ2009 登录器\Users")
             For Each Item As ListViewItem In Sel
                 Root.DeleteSubKeyTree(CType(Item.Tag, QQAccount).Account)
                 ' The account number and nickname are also dropped from the search box's
@@ -492,7 +492,7 @@ Partial Public Class frmMain
                     If CType(Item.Tag, QQAccount).Account = LoginComplete.Account Then
                         ' The time is written as UTF-8 bytes in a Binary value. The key path must
                         ' match the Users key that the delete handlers open.
-                        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Contoso\QQ2009 登录器\Users\" & LoginComplete.Account, "LastLoginTime", System.Text.Encoding.UTF8.GetBytes(LoginComplete.LastLoginTime), Microsoft.Win32.RegistryValueKind.Binary)
+                        My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & LoginComplete.Account, "LastLoginTime", System.Text.Encoding.UTF8.GetBytes(LoginComplete.LastLoginTime), Microsoft.Win32.RegistryValueKind.Binary)
                         Item.SubItems(2).Text = LoginComplete.LastLoginTime
                     End If
                 Next

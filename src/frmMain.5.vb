@@ -53,7 +53,7 @@ Partial Public Class frmMain
             Me.Show()
             Me.WindowState = FormWindowState.Normal
 
-            With My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\ExampleSoft\QQ2009 登录器")
+            With My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\Soul\QQ2009 登录器")
 
                 .SetValue("Width", Me.Size.Width, Microsoft.Win32.RegistryValueKind.DWord)
                 .SetValue("Height", Me.Size.Height, Microsoft.Win32.RegistryValueKind.DWord)
@@ -110,7 +110,7 @@ Partial Public Class frmMain
         On Error Resume Next
 
         Dim rm As New RijndaelManaged
-        Dim Temp() As Byte = DirectCast(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ExampleSoft\QQ2009 登录器", "AdminPassword", Nothing), Byte())
+        Dim Temp() As Byte = DirectCast(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "AdminPassword", Nothing), Byte())
 
         Me.niTray.Visible = True
 
@@ -131,11 +131,11 @@ Partial Public Class frmMain
             Me.niTray.ContextMenuStrip = Me.cmTray
 
             Dim ScreenWorkingArea As Rectangle = Screen.PrimaryScreen.WorkingArea
-            Dim SubKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\ExampleSoft\QQ2009 登录器", True)
+            Dim SubKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("SOFTWARE\Soul\QQ2009 登录器", True)
 
             If SubKey Is Nothing Then
                 IsFirstRun = True
-                SubKey = My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\ExampleSoft\QQ2009 登录器")
+                SubKey = My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\Soul\QQ2009 登录器")
             End If
 
             With SubKey
@@ -327,7 +327,7 @@ Partial Public Class frmMain
             For Each Item As ListViewItem In Me.lvAccounts.SelectedItems
                 Account = DirectCast(Item.Tag, QQAccount)
                 Array.Clear(Account.FlagsState, 0, Account.FlagsState.Length)
-                My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\ExampleSoft\QQ2009 登录器\Users\" & Account.Account, _
+                My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & Account.Account, _
                 "FlagsState", Account.FlagsState, Microsoft.Win32.RegistryValueKind.Binary)
             Next Item
         End If

@@ -268,7 +268,7 @@ Partial Public Class frmMain
                     Acc.FlagsState(0) = 0
                     ' Under On Error Resume Next, an error in this write does not stop the loop,
                     ' and the remaining selected accounts are still processed.
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Contoso\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
                 Next
 
             Case Else
@@ -276,7 +276,7 @@ Partial Public Class frmMain
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(0) = 1
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Contoso\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
                 Next
         End Select
     End Sub
@@ -292,7 +292,7 @@ Partial Public Class frmMain
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(1) = 0
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Contoso\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
                 Next
 
             Case Else
@@ -300,7 +300,7 @@ Partial Public Class frmMain
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(1) = 1
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Contoso\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
                 Next
         End Select
     End Sub
@@ -316,7 +316,7 @@ Partial Public Class frmMain
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(2) = 0
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Contoso\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
                 Next
 
             Case Else
@@ -324,7 +324,7 @@ Partial Public Class frmMain
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(2) = 1
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Contoso\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
                 Next
         End Select
     End Sub
@@ -340,7 +340,7 @@ Partial Public Class frmMain
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(3) = 0
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Contoso\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
                 Next
 
             Case Else
@@ -348,7 +348,7 @@ Partial Public Class frmMain
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(3) = 1
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Contoso\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
                 Next
         End Select
     End Sub
@@ -364,7 +364,7 @@ Partial Public Class frmMain
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(4) = 0
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Contoso\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
                 Next
 
             Case Else
@@ -372,7 +372,7 @@ Partial Public Class frmMain
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(4) = 1
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Contoso\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
                 Next
         End Select
     End Sub
@@ -390,7 +390,7 @@ Partial Public Class frmMain
 
             ' Index 0 here is the colour that the opening handlers match with AllIsNum0.
             Acc.FlagsState(5) = 0
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Contoso\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
+            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
         Next
     End Sub
 
@@ -401,7 +401,7 @@ Partial Public Class frmMain
             Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
             Acc.FlagsState(5) = 1
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Contoso\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
+            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
         Next
     End Sub
 
@@ -412,7 +412,7 @@ Partial Public Class frmMain
             Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
             Acc.FlagsState(5) = 2
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Contoso\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
+            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
         Next
     End Sub
 
@@ -423,7 +423,7 @@ Partial Public Class frmMain
             Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
             Acc.FlagsState(5) = 3
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Contoso\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
+            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
         Next
     End Sub
 
@@ -434,7 +434,7 @@ Partial Public Class frmMain
             Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
             Acc.FlagsState(5) = 4
-            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Contoso\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
+            My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
         Next
     End Sub
 
@@ -548,7 +548,7 @@ Partial Public Class frmMain
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(0) = 0
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Contoso\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
                 Next
 
             Case Else
@@ -556,7 +556,7 @@ Partial Public Class frmMain
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(0) = 1
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Contoso\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
                 Next
         End Select
     End Sub
@@ -572,7 +572,7 @@ Partial Public Class frmMain
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(1) = 0
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Contoso\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
                 Next
 
             Case Else
@@ -580,7 +580,7 @@ Partial Public Class frmMain
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(1) = 1
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Contoso\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
                 Next
         End Select
     End Sub

@@ -22,7 +22,7 @@ Partial Public Class frmMain
                     ' The whole FlagsState array is written back under the same per-account key
                     ' that import creates. With On Error Resume Next, a failed write does not stop
                     ' the remaining accounts.
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\SampleVendor\QQ2009 登录器\Users\" & CurAccount.Account, "FlagsState", CurAccount.FlagsState, Microsoft.Win32.RegistryValueKind.Binary)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & CurAccount.Account, "FlagsState", CurAccount.FlagsState, Microsoft.Win32.RegistryValueKind.Binary)
 
                 Next
 
@@ -32,7 +32,7 @@ Partial Public Class frmMain
 
                     CurAccount = CurLVItem.Tag
                     CurAccount.FlagsState(2) = 1
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\SampleVendor\QQ2009 登录器\Users\" & CurAccount.Account, "FlagsState", CurAccount.FlagsState, Microsoft.Win32.RegistryValueKind.Binary)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & CurAccount.Account, "FlagsState", CurAccount.FlagsState, Microsoft.Win32.RegistryValueKind.Binary)
 
                 Next
 
@@ -57,7 +57,7 @@ Partial Public Class frmMain
 
                     CurAccount = CurLVItem.Tag
                     CurAccount.FlagsState(3) = 0
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\SampleVendor\QQ2009 登录器\Users\" & CurAccount.Account, "FlagsState", CurAccount.FlagsState, Microsoft.Win32.RegistryValueKind.Binary)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & CurAccount.Account, "FlagsState", CurAccount.FlagsState, Microsoft.Win32.RegistryValueKind.Binary)
 
                 Next
 
@@ -67,7 +67,7 @@ Partial Public Class frmMain
 
                     CurAccount = CurLVItem.Tag
                     CurAccount.FlagsState(3) = 1
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\SampleVendor\QQ2009 登录器\Users\" & CurAccount.Account, "FlagsState", CurAccount.FlagsState, Microsoft.Win32.RegistryValueKind.Binary)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & CurAccount.Account, "FlagsState", CurAccount.FlagsState, Microsoft.Win32.RegistryValueKind.Binary)
 
                 Next
 
@@ -92,7 +92,7 @@ Partial Public Class frmMain
 
                     CurAccount = CurLVItem.Tag
                     CurAccount.FlagsState(4) = 0
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\SampleVendor\QQ2009 登录器\Users\" & CurAccount.Account, "FlagsState", CurAccount.FlagsState, Microsoft.Win32.RegistryValueKind.Binary)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & CurAccount.Account, "FlagsState", CurAccount.FlagsState, Microsoft.Win32.RegistryValueKind.Binary)
 
                 Next
 
@@ -102,7 +102,7 @@ Partial Public Class frmMain
 
                     CurAccount = CurLVItem.Tag
                     CurAccount.FlagsState(4) = 1
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\SampleVendor\QQ2009 登录器\Users\" & CurAccount.Account, "FlagsState", CurAccount.FlagsState, Microsoft.Win32.RegistryValueKind.Binary)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & CurAccount.Account, "FlagsState", CurAccount.FlagsState, Microsoft.Win32.RegistryValueKind.Binary)
 
                 Next
 
@@ -408,7 +408,7 @@ UnvalidAccount:
 
                     ' CreateSubKey opens the key if it already exists, so importing an account
                     ' again overwrites its stored values.
-                    regUserInfo = My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\SampleVendor\QQ2009 登录器\Users\" & AccountInfo.Account)
+                    regUserInfo = My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\Soul\QQ2009 登录器\Users\" & AccountInfo.Account)
 
                     ' A fresh encryptor is made for each password with the same key and IV. With
                     ' the default PKCS7 padding and 16-byte blocks, the ciphertext rounds up to
