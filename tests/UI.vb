@@ -15,6 +15,13 @@ Friend Module UI
     Public ReadOnly QQClient As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, _
         "..", "..", "..", "..", "stubs", "QQ", "bin", "Debug", "net48", "QQ.exe"))
 
+    ''' <summary>The program's default form instances, as its own code reaches them.</summary>
+    Public ReadOnly Property Forms() As Global.QQ2009登录器.My.MyProject.MyForms
+        Get
+            Return Global.QQ2009登录器.My.MyProject.Forms
+        End Get
+    End Property
+
     ''' <summary>Texts of the message boxes answered so far.</summary>
     Public Messages As New List(Of String)
     ''' <summary>Types of the dialogs answered so far, in order.</summary>
@@ -26,11 +33,11 @@ Friend Module UI
         Dim Failure As ExceptionDispatchInfo = Nothing
         Dim Worker As New Thread( _
             Sub()
-                Reset()
                 Dim Timer As New System.Windows.Forms.Timer With {.Interval = 50}
-                AddHandler Timer.Tick, AddressOf AnswerDialog
-                Timer.Start()
                 Try
+                    Reset()
+                    AddHandler Timer.Tick, AddressOf AnswerDialog
+                    Timer.Start()
                     Body()
                 Catch ex As Exception
                     Failure = ExceptionDispatchInfo.Capture(ex)
@@ -141,7 +148,7 @@ Friend Module UI
 
     ''' <summary>Shows the main window as My.MyApplication does and lets its Load and Shown run.</summary>
     Function StartMain() As frmMain
-        Dim Main As frmMain = Global.QQ2009登录器.My.MyProject.Forms.frmMain
+        Dim Main As frmMain = Forms.frmMain
         Main.Show()
         PumpAnswers()
         Return Main
@@ -165,6 +172,21 @@ Friend Module UI
         For Each Account As String In Accounts
             ItemOf(Main, Account).Selected = True
         Next
+    End Sub
+
+    ''' <summary>Opens the menus above a menu item, as a user does before clicking it, and clicks it.</summary>
+    Sub Choose(ByVal Item As ToolStripItem)
+        Dim Owners As New List(Of ToolStripDropDownItem)
+        Dim Owner As ToolStripDropDownItem = TryCast(Item.OwnerItem, ToolStripDropDownItem)
+        Do While Owner IsNot Nothing
+            Owners.Insert(0, Owner)
+            Owner = TryCast(Owner.OwnerItem, ToolStripDropDownItem)
+        Loop
+        For Each Menu As ToolStripDropDownItem In Owners
+            Menu.ShowDropDown()
+        Next
+        Item.PerformClick()
+        If Owners.Count > 0 Then Owners(0).HideDropDown()
     End Sub
 
     ''' <summary>Raises a key on a control through the form's own handler, as the key press would.</summary>
