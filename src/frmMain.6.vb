@@ -91,9 +91,8 @@ Partial Public Class frmMain
         Dim Temp As ListView.SelectedListViewItemCollection = lvAccounts.SelectedItems
         Dim Num As Integer = Temp.Count
 
-        ' The reset item is disabled each time the menu opens, whatever the selection. Nothing
-        ' here enables it again.
-        mnuResetAccountFlags.Enabled = False
+        ' The reset item is enabled while accounts are selected.
+        mnuResetAccountFlags.Enabled = Num > 0
 
         ' Array.TrueForAll returns True for an empty array. Without this guard, each mark 0 to 4
         ' would test as all-true and show Checked, and every colour item would be checked

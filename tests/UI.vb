@@ -52,12 +52,18 @@ Friend Module UI
                         End If
                         Open.Dispose()
                     Next
+                    ' Forms made but never shown are disposed too, not left to the finalizer.
+                    For Each Field As FieldInfo In Forms.GetType().GetFields()
+                        Dim Made As Form = TryCast(Field.GetValue(Forms), Form)
+                        If Made IsNot Nothing Then Made.Dispose()
+                    Next
                     Reset()
                 End Try
             End Sub)
         Worker.SetApartmentState(ApartmentState.STA)
+        Worker.IsBackground = True
         Worker.Start()
-        Worker.Join()
+        If Not Worker.Join(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("The test hangs on a dialog")
         If Failure IsNot Nothing Then Failure.Throw()
     End Sub
 
@@ -146,8 +152,12 @@ Friend Module UI
              Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal AndAlso f.Visible))
     End Sub
 
-    ''' <summary>Shows the main window as My.MyApplication does and lets its Load and Shown run.</summary>
+    ''' <summary>
+    ''' Shows the main window as My.MyApplication does and lets its Load and Shown run; on a first
+    ''' run it answers the notice and closes Options.
+    ''' </summary>
     Function StartMain() As frmMain
+        If Registry.LocalMachine.OpenSubKey(ProgramKey) Is Nothing Then Answer(OK, Cancel)
         Dim Main As frmMain = Forms.frmMain
         Main.Show()
         PumpAnswers()
