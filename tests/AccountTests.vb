@@ -13,11 +13,6 @@ Public Class AccountTests
                End Sub
     End Function
 
-    Private Shared Function Restart(ByVal Main As frmMain) As frmMain
-        Main.Close()
-        Return StartMain()
-    End Function
-
     <Fact()> _
     Public Sub AddedAccountIsStoredEncryptedAndLoadedAgain()
         Run(Sub()

@@ -69,6 +69,19 @@ Friend Module UI
 
     ''' <summary>Puts the program's state and registry key back as on a new machine.</summary>
     Sub Reset()
+        Forget()
+        Messages.Clear()
+        Dialogs.Clear()
+        Answers.Clear()
+        Pending = False
+        Registry.LocalMachine.DeleteSubKeyTree(ProgramKey, False)
+        Using RunKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+            If RunKey IsNot Nothing Then RunKey.DeleteValue("QQ2009 登录器", False)
+        End Using
+    End Sub
+
+    ''' <summary>Puts the program's module state back as a new start of the program has it.</summary>
+    Sub Forget()
         UnhandledExceptionRestore()
         LoginDequeue.Clear()
         ExitTools()
@@ -90,14 +103,6 @@ Friend Module UI
         For Index As Integer = 0 To 9
             FlagNames(Index) = "<标记&" & Index & ">"
         Next
-        Messages.Clear()
-        Dialogs.Clear()
-        Answers.Clear()
-        Pending = False
-        Registry.LocalMachine.DeleteSubKeyTree(ProgramKey, False)
-        Using RunKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
-            If RunKey IsNot Nothing Then RunKey.DeleteValue("QQ2009 登录器", False)
-        End Using
     End Sub
 
     ''' <summary>Queues answers for the next modal dialogs, one each, in the order they open.</summary>
@@ -172,6 +177,13 @@ Friend Module UI
             Key.SetValue("Nickname", Encoding.UTF8.GetBytes(Nickname), RegistryValueKind.Binary)
         End Using
     End Sub
+
+    ''' <summary>Closes the main window and starts it again as a new start of the program does.</summary>
+    Function Restart(ByVal Main As frmMain) As frmMain
+        Main.Close()
+        Forget()
+        Return StartMain()
+    End Function
 
     Function ItemOf(ByVal Main As frmMain, ByVal Account As String) As ListViewItem
         Return Main.lvAccounts.Items.Cast(Of ListViewItem).FirstOrDefault(Function(i) i.SubItems(1).Text = Account)
