@@ -366,7 +366,7 @@ Public Class frmDataTransfer
 
                     FileClose(TempFile)
 
-                    MsgBox("已成功将程序数据保存到文件“" + SaveFileDialog1.FileName + "”中。", MsgBoxStyle.Information)
+                    MsgBox("已成功将程序数据保存到文件““" + SaveFileDialog1.FileName + "””中。", MsgBoxStyle.Information)
                     DialogResult = Windows.Forms.DialogResult.OK
 
                 End If

@@ -22,12 +22,18 @@ Friend Module UI
         End Get
     End Property
 
+    ''' <summary>The default form instances made so far on this thread.</summary>
+    Private Function Made() As IEnumerable(Of Form)
+        Return Forms.GetType().GetFields().Select(Function(Field) TryCast(Field.GetValue(Forms), Form)).Where(Function(f) f IsNot Nothing).ToList()
+    End Function
+
     ''' <summary>Texts of the message boxes answered so far.</summary>
     Public Messages As New List(Of String)
     ''' <summary>Types of the dialogs answered so far, in order.</summary>
     Public Dialogs As New List(Of Type)
     Private Answers As New Queue(Of Action(Of Form))
     Private Pending As Boolean
+    Private AnswerFailure As ExceptionDispatchInfo
 
     Sub Run(ByVal Body As Action)
         Dim Failure As ExceptionDispatchInfo = Nothing
@@ -39,6 +45,7 @@ Friend Module UI
                     AddHandler Timer.Tick, AddressOf AnswerDialog
                     Timer.Start()
                     Body()
+                    If AnswerFailure IsNot Nothing Then AnswerFailure.Throw()
                 Catch ex As Exception
                     Failure = ExceptionDispatchInfo.Capture(ex)
                 Finally
@@ -53,9 +60,8 @@ Friend Module UI
                         Open.Dispose()
                     Next
                     ' Forms made but never shown are disposed too, not left to the finalizer.
-                    For Each Field As FieldInfo In Forms.GetType().GetFields()
-                        Dim Made As Form = TryCast(Field.GetValue(Forms), Form)
-                        If Made IsNot Nothing Then Made.Dispose()
+                    For Each Open As Form In Made()
+                        Open.Dispose()
                     Next
                     Reset()
                 End Try
@@ -74,6 +80,7 @@ Friend Module UI
         Dialogs.Clear()
         Answers.Clear()
         Pending = False
+        AnswerFailure = Nothing
         Registry.LocalMachine.DeleteSubKeyTree(ProgramKey, False)
         Using RunKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
             If RunKey IsNot Nothing Then RunKey.DeleteValue("QQ2009 登录器", False)
@@ -114,8 +121,10 @@ Friend Module UI
 
     Private Sub AnswerDialog(ByVal sender As Object, ByVal e As EventArgs)
         If Pending OrElse Answers.Count = 0 Then Exit Sub
-        Dim Top As Form = Application.OpenForms.Cast(Of Form).LastOrDefault( _
-            Function(f) f.Modal AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None)
+        ' A modal loop disables the other windows, so the dialog on top is the enabled one. Mono
+        ' leaves a dialog shown a second time out of OpenForms, hence the default instances too.
+        Dim Top As Form = Application.OpenForms.Cast(Of Form).Concat(Made()).LastOrDefault( _
+            Function(f) f.Modal AndAlso f.Visible AndAlso f.Enabled)
         If Top Is Nothing Then Exit Sub
         Dim Text As FieldInfo = Top.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         If Text IsNot Nothing Then Messages.Add(CStr(Text.GetValue(Top)))
@@ -124,7 +133,13 @@ Friend Module UI
         Pending = True
         Top.BeginInvoke(New MethodInvoker(Sub()
                                               Pending = False
-                                              Action(Top)
+                                              Try
+                                                  Action(Top)
+                                              Catch ex As Exception
+                                                  If AnswerFailure Is Nothing Then AnswerFailure = ExceptionDispatchInfo.Capture(ex)
+                                                  Answers.Clear()
+                                                  Top.DialogResult = DialogResult.Cancel
+                                              End Try
                                           End Sub))
     End Sub
 
@@ -145,6 +160,7 @@ Friend Module UI
     Sub Pump(ByVal Condition As Func(Of Boolean), Optional ByVal Seconds As Integer = 15)
         Dim Deadline As Date = Now.AddSeconds(Seconds)
         Do Until Condition()
+            If AnswerFailure IsNot Nothing Then AnswerFailure.Throw()
             If Now > Deadline Then Throw New TimeoutException("Condition not met in " & Seconds & " s")
             Application.DoEvents()
             Thread.Sleep(20)
@@ -153,6 +169,7 @@ Friend Module UI
 
     ''' <summary>Waits until every queued answer has been given and its dialog has closed.</summary>
     Sub PumpAnswers()
+        If AnswerFailure IsNot Nothing Then AnswerFailure.Throw()
         Pump(Function() Answers.Count = 0 AndAlso Not Pending AndAlso _
              Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.Modal AndAlso f.Visible))
     End Sub
@@ -204,11 +221,14 @@ Friend Module UI
             Owners.Insert(0, Owner)
             Owner = TryCast(Owner.OwnerItem, ToolStripDropDownItem)
         Loop
+        Dim Strip As ContextMenuStrip = TryCast(If(Owners.Count > 0, Owners(0).Owner, Item.Owner), ContextMenuStrip)
+        If Strip IsNot Nothing Then Strip.Show(Drawing.Point.Empty)
         For Each Menu As ToolStripDropDownItem In Owners
             Menu.ShowDropDown()
         Next
         Item.PerformClick()
         If Owners.Count > 0 Then Owners(0).HideDropDown()
+        If Strip IsNot Nothing Then Strip.Close()
     End Sub
 
     ''' <summary>Raises a key on a control through the form's own handler, as the key press would.</summary>
