@@ -33,6 +33,8 @@ Friend Module UI
     Public Dialogs As New List(Of Type)
     Private Answers As New Queue(Of Action(Of Form))
     Private Pending As Boolean
+    ''' <summary>Dialogs whose answer is running; a dialog that one of them opens is answered next.</summary>
+    Private Acting As New List(Of Form)
     Private AnswerFailure As ExceptionDispatchInfo
 
     Sub Run(ByVal Body As Action)
@@ -80,6 +82,7 @@ Friend Module UI
         Dialogs.Clear()
         Answers.Clear()
         Pending = False
+        Acting.Clear()
         AnswerFailure = Nothing
         Registry.LocalMachine.DeleteSubKeyTree(ProgramKey, False)
         Using RunKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
@@ -125,13 +128,14 @@ Friend Module UI
         ' leaves a dialog shown a second time out of OpenForms, hence the default instances too.
         Dim Top As Form = Application.OpenForms.Cast(Of Form).Concat(Made()).LastOrDefault( _
             Function(f) f.Modal AndAlso f.Visible AndAlso f.Enabled)
-        If Top Is Nothing Then Exit Sub
+        If Top Is Nothing OrElse Acting.Contains(Top) Then Exit Sub
         Dim Text As FieldInfo = Top.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         If Text IsNot Nothing Then Messages.Add(CStr(Text.GetValue(Top)))
         Dialogs.Add(Top.GetType())
         Dim Action As Action(Of Form) = Answers.Dequeue()
         Pending = True
         Top.BeginInvoke(New MethodInvoker(Sub()
+                                              Acting.Add(Top)
                                               Pending = False
                                               Try
                                                   Action(Top)
@@ -139,6 +143,8 @@ Friend Module UI
                                                   If AnswerFailure Is Nothing Then AnswerFailure = ExceptionDispatchInfo.Capture(ex)
                                                   Answers.Clear()
                                                   Top.DialogResult = DialogResult.Cancel
+                                              Finally
+                                                  Acting.Remove(Top)
                                               End Try
                                           End Sub))
     End Sub
