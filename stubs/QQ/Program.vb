@@ -17,6 +17,7 @@ Module Program
         Window.Text = "QQ"
         If Account.Length > 0 Then Window.Text &= " - " & Account
         If Status.Length > 0 Then Window.Text &= " (STAT:" & Status & ")"
+        Window.Controls.Add(New Label With {.Text = Window.Text, .Dock = DockStyle.Fill})
         Application.Run(Window)
     End Sub
 
