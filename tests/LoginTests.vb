@@ -135,4 +135,19 @@ Public Class LoginTests
             End Sub)
     End Sub
 
+    <Fact()> _
+    Public Sub SafeEditOfTheClientIsHeldWhileTheProgramRuns()
+        Dim Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "qq2009-client")
+        Dim SafeEdit As String = IO.Path.Combine(Folder, "SafeEdit.dll")
+        IO.Directory.CreateDirectory(Folder)
+        IO.File.WriteAllBytes(SafeEdit, New Byte(9) {})
+        Run(Sub()
+                Dim Main As frmMain = StartWith(IO.Path.Combine(Folder, "QQ.exe"), 1)
+                Assert.Throws(Of IO.IOException)(Sub() IO.File.OpenRead(SafeEdit).Dispose())
+                Main.Close()
+                IO.File.OpenRead(SafeEdit).Dispose()
+            End Sub)
+        IO.Directory.Delete(Folder, True)
+    End Sub
+
 End Class
