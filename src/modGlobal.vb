@@ -318,10 +318,6 @@ Public Module modGlobal
         If Result Then Account.LastLoginTime = Now.ToString()
         LoginCurrent = Nothing
         LoginDequeue.Enqueue(Account)
-        If LoginCancel Then
-            LoginQueue.Clear()
-            LoginModes.Clear()
-        End If
     End Sub
 
     ''' <summary>
@@ -376,7 +372,7 @@ Public Module modGlobal
     Public Sub ExitTools()
         On Error Resume Next
         For Each Tool As ToolItem In Tools
-            If Tool.IsRunning Then Tool.Stop()
+            Tool.Stop()
         Next
     End Sub
 

@@ -98,7 +98,7 @@ Public Class MainWindowTests
                            CType(f, frmAbout).btnClose.PerformClick()
                        End Sub)
                 Choose(Main.mnuAbout)
-                Assert.Equal("版本:" & Application.ProductVersion, Version)
+                Assert.Equal("版本:" & FileVersionInfo.GetVersionInfo(GetType(frmAbout).Assembly.Location).ProductVersion, Version)
             End Sub)
     End Sub
 

@@ -4,6 +4,13 @@ Public Class TransferTests
 
     Private Shared ReadOnly Folder As String = IO.Path.GetTempPath()
 
+    ''' <summary>Chooses Restore in the backup dialog and presses OK.</summary>
+    Private Shared ReadOnly Restore As Action(Of Form) = _
+        Sub(f)
+            CType(f, frmDataTransfer).rbRestore.Checked = True
+            CType(f, frmDataTransfer).btnOK.PerformClick()
+        End Sub
+
     Private Shared Function Lines(ByVal FileName As String) As String()
         Return IO.File.ReadAllLines(FileName)
     End Function
@@ -114,10 +121,7 @@ Public Class TransferTests
                 Assert.Contains(FileName, Messages.Last())
                 Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree(ProgramKey & "\Users")
                 Microsoft.Win32.Registry.LocalMachine.CreateSubKey(ProgramKey).DeleteValue("AutoExit", False)
-                Answer(Sub(f)
-                           CType(f, frmDataTransfer).rbRestore.Checked = True
-                           CType(f, frmDataTransfer).btnOK.PerformClick()
-                       End Sub, ChooseFile(FileName), OK, Cancel)
+                Answer(Restore, ChooseFile(FileName), OK, Cancel)
                 Choose(Main.mnuDataTransfer)
                 PumpAnswers()
                 Assert.Contains("数据已成功恢复", Messages.Last())
@@ -140,10 +144,7 @@ Public Class TransferTests
         Run(Sub()
                 StoreAccount("10001", "Alice", "pw1")
                 Dim Main As frmMain = StartMain()
-                Answer(Sub(f)
-                           CType(f, frmDataTransfer).rbRestore.Checked = True
-                           CType(f, frmDataTransfer).btnOK.PerformClick()
-                       End Sub, ChooseFile(FileName), OK, Cancel)
+                Answer(Restore, ChooseFile(FileName), OK, Cancel)
                 Choose(Main.mnuDataTransfer)
                 PumpAnswers()
                 Assert.Equal("无效的数据文件或数据文件已损坏！", Messages.Last())
