@@ -494,6 +494,7 @@ Partial Public Class frmMain
                         ' match the Users key that the delete handlers open.
                         My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & LoginComplete.Account, "LastLoginTime", System.Text.Encoding.UTF8.GetBytes(LoginComplete.LastLoginTime), Microsoft.Win32.RegistryValueKind.Binary)
                         Item.SubItems(2).Text = LoginComplete.LastLoginTime
+                        CType(Item.Tag, QQAccount).LastLoginTime = LoginComplete.LastLoginTime
                     End If
                 Next
             Else

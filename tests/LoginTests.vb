@@ -65,7 +65,7 @@ Public Class LoginTests
     End Sub
 
     <Fact()> _
-    Public Sub CustomLoginPassesItsStatusWithoutChangingTheAccount()
+    Public Sub CustomLoginPassesItsStatusWithoutChangingTheAccountAndRecordsItsTime()
         Run(Sub()
                 Dim Main As frmMain = StartWith(QQClient, 1)
                 SelectOnly(Main, "10001")
@@ -81,6 +81,11 @@ Public Class LoginTests
                 Assert.Equal(QQStatus.None, AccountOf(Main, "10001").Status)
                 Assert.Equal(QQStatus.Invisible, TempCustomLoginStatus)
                 Pump(Function() ItemOf(Main, "10001").ImageKey = "Online")
+                ' The copy's new time reaches the row's own account, which the status bar reads.
+                Pump(Function() ItemOf(Main, "10001").SubItems(2).Text <> String.Empty)
+                Dim Time As String = ItemOf(Main, "10001").SubItems(2).Text
+                Assert.Equal(Time, AccountOf(Main, "10001").LastLoginTime)
+                Pump(Function() Main.labInformation.Text.EndsWith("最后登录时间:" & Time))
             End Sub)
     End Sub
 
