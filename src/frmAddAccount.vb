@@ -98,6 +98,11 @@ Public Class frmAddAccount
         Key.SetValue("LastLoginTime", Encoding.UTF8.GetBytes(NewAccount.LastLoginTime), RegistryValueKind.Binary)
         Key.SetValue("FlagsState", NewAccount.FlagsState, RegistryValueKind.Binary)
         Key.Close()
+        ' A key that cannot be created or written (no rights to the hive) leaves the account unsaved.
+        If Err.Number <> 0 Then
+            MsgBox("无法保存帐号！", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
 
         Dim Temp As New ListViewItem
         Temp.Tag = NewAccount

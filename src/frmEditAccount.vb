@@ -75,6 +75,10 @@ Public Class frmEditAccount
             reg.SetValue("Nickname", Encoding.UTF8.GetBytes(.Nickname), RegistryValueKind.Binary)
             reg.SetValue("Remark", Encoding.UTF8.GetBytes(.Remark), RegistryValueKind.Binary)
             reg.Close()
+            If Err.Number <> 0 Then
+                MsgBox("无法保存帐号！", MsgBoxStyle.Exclamation)
+                Exit Sub
+            End If
 
             ' EditItem.Text still holds the old nickname here, so it must be removed from
             ' autocomplete before the text is replaced below.

@@ -23,8 +23,11 @@ Public Class frmExtToolProp
         Dim TmpToolItem As ToolItem = EditItem.Tag
         TmpToolItem.StartupType = cboStartupType.SelectedIndex
 
-        ' A failed write is skipped; the list text and OK result still follow.
         My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\External Tools\" & TmpToolItem.Name, "StartupType", TmpToolItem.StartupType, Microsoft.Win32.RegistryValueKind.DWord)
+        If Err.Number <> 0 Then
+            MsgBox("无法保存启动类型！", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
 
         EditItem.SubItems(3).Text = IIf(TmpToolItem.StartupType = ToolStartupType.Auto, "自动", "手动")
 

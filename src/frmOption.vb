@@ -126,6 +126,8 @@ Public Class frmOption
                 Exit Sub
             End If
 
+            Dim OldPassword As String = modGlobal.AdminPassword
+            Dim OldPasswordKey As Byte() = modGlobal.AdminPasswordKey
             modGlobal.AdminPassword = txtNewPassword.Text
 
             Dim NewPasswordBytes(-1) As Byte
@@ -154,6 +156,13 @@ Public Class frmOption
                                                   TransformFinalBlock(NewPasswordBytes, 0, NewPasswordBytes.Length), RegistryValueKind.Binary)
                 Next
             End With
+            ' Unless every password is stored under the new key, the old password stays in force.
+            If Err.Number <> 0 Then
+                modGlobal.AdminPassword = OldPassword
+                modGlobal.AdminPasswordKey = OldPasswordKey
+                MsgBox("无法保存管理员口令！", MsgBoxStyle.Exclamation)
+                Exit Sub
+            End If
 
         End If
 #End Region
@@ -225,6 +234,11 @@ Public Class frmOption
         My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "QQVersion", modGlobal.QQVersion, RegistryValueKind.DWord)
         modGlobal.QQPath = txtQQPath.Text
         My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "QQPath", System.Text.Encoding.UTF8.GetBytes(modGlobal.QQPath), RegistryValueKind.Binary)
+
+        If Err.Number <> 0 Then
+            MsgBox("无法保存选项！", MsgBoxStyle.Exclamation)
+            Exit Sub
+        End If
 
         modGlobal.LockQQSafeEdit()
         Me.DialogResult = DialogResult.OK

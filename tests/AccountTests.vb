@@ -32,40 +32,49 @@ Public Class AccountTests
     End Sub
 
     <Fact()> _
-    Public Sub AddDialogRefusesEmptyAccountDuplicateAndEmptyPassword()
+    Public Sub AddDialogRefusesEmptyAccountDuplicateEmptyPasswordAndAnUnstorableAccount()
         Run(Sub()
                 StoreAccount("10001", "Alice", "pw")
                 Dim Main As frmMain = StartMain()
-                Answer(Fill("", "pw"), OK, Fill("10001", "pw"), OK, Fill("20002", ""), OK, Cancel)
-                Choose(Main.mnuAddAccount)
-                PumpAnswers()
-                Assert.Equal({"帐号不能为空！", "该帐号已存在！", "密码不能为空！"}, Messages)
+                Unwritable("\Users\20003", Sub()
+                                               Answer(Fill("", "pw"), OK, Fill("10001", "pw"), OK, Fill("20002", ""), OK, Fill("20003", "pw"), OK, Cancel)
+                                               Choose(Main.mnuAddAccount)
+                                               PumpAnswers()
+                                           End Sub)
+                Assert.Equal({"帐号不能为空！", "该帐号已存在！", "密码不能为空！", "无法保存帐号！"}, Messages)
                 Assert.Equal(1, Main.lvAccounts.Items.Count)
                 Assert.Null(Value("\Users\20002", "Password"))
             End Sub)
     End Sub
 
     <Fact()> _
-    Public Sub EditRefusesAnEmptyPasswordAndStoresTheChange()
+    Public Sub EditRefusesAnEmptyPasswordOrAnUnstorableChangeAndStoresTheChange()
         Run(Sub()
                 StoreAccount("10001", "Alice", "pw")
                 Dim Main As frmMain = StartMain()
                 SelectOnly(Main, "10001")
-                Answer(Sub(f)
-                           Dim Dialog As frmEditAccount = CType(f, frmEditAccount)
-                           Dialog.txtPassword.Text = String.Empty
-                           Dialog.btnOK.PerformClick()
-                       End Sub, OK, _
-                       Sub(f)
-                           Dim Dialog As frmEditAccount = CType(f, frmEditAccount)
-                           Dialog.txtNickname.Text = "Alicia"
-                           Dialog.txtPassword.Text = "new"
-                           Dialog.cboStatus.SelectedIndex = QQStatus.Busy
-                           Dialog.btnOK.PerformClick()
-                       End Sub)
+                Dim Change As Action(Of Form) = _
+                    Sub(f)
+                        Dim Dialog As frmEditAccount = CType(f, frmEditAccount)
+                        Dialog.txtNickname.Text = "Alicia"
+                        Dialog.txtPassword.Text = "new"
+                        Dialog.cboStatus.SelectedIndex = QQStatus.Busy
+                        Dialog.btnOK.PerformClick()
+                    End Sub
+                Unwritable("\Users\10001", Sub()
+                                               Answer(Sub(f)
+                                                          Dim Dialog As frmEditAccount = CType(f, frmEditAccount)
+                                                          Dialog.txtPassword.Text = String.Empty
+                                                          Dialog.btnOK.PerformClick()
+                                                      End Sub, OK, Change, OK, Cancel)
+                                               Choose(Main.mnuEditAccount)
+                                               PumpAnswers()
+                                           End Sub)
+                Assert.Equal({"密码不能为空！", "无法保存帐号！"}, Messages)
+                Assert.Equal("Alice", ItemOf(Main, "10001").Text)
+                Answer(Change)
                 Choose(Main.mnuEditAccount)
                 PumpAnswers()
-                Assert.Equal({"密码不能为空！"}, Messages)
                 Main = Restart(Main)
                 Dim Account As QQAccount = CType(ItemOf(Main, "10001").Tag, QQAccount)
                 Assert.Equal("Alicia", ItemOf(Main, "10001").Text)

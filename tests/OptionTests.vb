@@ -108,6 +108,22 @@ Public Class OptionTests
     End Sub
 
     <Fact()> _
+    Public Sub OptionsThatCannotBeStoredKeepTheDialogOpenAndTheOldAdminPassword()
+        Run(Sub()
+                StoreAccount("10001", "Alice", "pw1")
+                Dim Main As frmMain = StartMain()
+                Unwritable(String.Empty, Sub()
+                                             Answer(SetPassword("", "admin"), OK, SetPassword("", ""), OK, Cancel)
+                                             Choose(Main.mnuOption)
+                                             PumpAnswers()
+                                         End Sub)
+                Assert.Equal({"无法保存管理员口令！", "无法保存选项！"}, Messages)
+                Assert.Equal(String.Empty, AdminPassword)
+                Assert.Equal(New Byte(31) {}, AdminPasswordKey)
+            End Sub)
+    End Sub
+
+    <Fact()> _
     Public Sub ThreeWrongAdminPasswordsCloseTheProgram()
         Run(Sub()
                 StoreAccount("10001", "Alice", "pw1")

@@ -38,6 +38,23 @@ Public Class ToolTests
                 Dim Main As frmMain = StartMain()
                 Dim Tool As ToolItem = Tools(0)
                 Assert.False(Tool.IsRunning)
+                Dim SetAuto As Action(Of Form) = _
+                    Sub(f)
+                        CType(f, frmExtToolProp).cboStartupType.SelectedIndex = ToolStartupType.Auto
+                        CType(f, frmExtToolProp).btnOK.PerformClick()
+                    End Sub
+                Unwritable("\External Tools\sleeper", Sub()
+                                                          Answer(Sub(f)
+                                                                     CType(f, frmExtTools).lvList.Items(0).Selected = True
+                                                                     Choose(CType(f, frmExtTools).cmProp)
+                                                                     f.DialogResult = DialogResult.Cancel
+                                                                 End Sub, SetAuto, OK, Cancel)
+                                                          Choose(Main.mnuExternalTools)
+                                                          PumpAnswers()
+                                                      End Sub)
+                Assert.Equal({"无法保存启动类型！"}, Messages)
+                Assert.Equal("手动", Row(0).SubItems(3).Text)
+                Install("sleeper", "/bin/sleep", ToolStartupType.Manual)
                 Answer(Sub(f)
                            Dim List As frmExtTools = CType(f, frmExtTools)
                            List.lvList.Items(0).Selected = True
@@ -47,11 +64,7 @@ Public Class ToolTests
                            Pump(Function() Row(0).SubItems(2).Text = String.Empty)
                            Choose(List.cmProp)
                            f.DialogResult = DialogResult.Cancel
-                       End Sub, _
-                       Sub(f)
-                           CType(f, frmExtToolProp).cboStartupType.SelectedIndex = ToolStartupType.Auto
-                           CType(f, frmExtToolProp).btnOK.PerformClick()
-                       End Sub)
+                       End Sub, SetAuto)
                 Choose(Main.mnuExternalTools)
                 PumpAnswers()
                 Assert.Equal("自动", Row(0).SubItems(3).Text)

@@ -242,6 +242,21 @@ Friend Module UI
         Target.GetType().GetMethod(Handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, New Object() {Target, New KeyEventArgs(Key)})
     End Sub
 
+    ''' <summary>
+    ''' Runs the body while a key of the program's cannot be written, as for a user without rights to
+    ''' the hive: Mono keeps each key as a folder, and a file in its place makes every write to it fail.
+    ''' </summary>
+    Sub Unwritable(ByVal SubKey As String, ByVal Body As Action)
+        Registry.LocalMachine.DeleteSubKeyTree(ProgramKey & SubKey, False)
+        Dim Folder As String = "/etc/mono/registry/LocalMachine/" & (ProgramKey & SubKey).Replace("\", "/").ToLowerInvariant()
+        IO.File.WriteAllText(Folder, String.Empty)
+        Try
+            Body()
+        Finally
+            IO.File.Delete(Folder)
+        End Try
+    End Sub
+
     Function Value(ByVal SubKey As String, ByVal Name As String) As Object
         Return Registry.GetValue("HKEY_LOCAL_MACHINE\" & ProgramKey & SubKey, Name, Nothing)
     End Function
