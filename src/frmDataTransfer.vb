@@ -69,17 +69,24 @@ Public Class frmDataTransfer
 
                     Seek(TempFile, 17)
 
+                    Dim TempLength As Integer
+                    Try
+                        FileGet(TempFile, TempLength)
+                        TempBytes = New Byte(TempLength - 1) {}
+                        FileGet(TempFile, TempBytes)
+
+                        TempBytes = Crypto.CreateDecryptor().TransformFinalBlock(TempBytes, 0, TempBytes.Length)
+                    Catch ex As Exception
+                        FileClose(TempFile)
+                        MsgBox("无效的数据文件或数据文件已损坏！", MsgBoxStyle.Exclamation)
+                        Exit Sub
+                    End Try
+
                     '删除原有数据
                     Dim TempSubKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\Soul")
                     TempSubKey.DeleteSubKeyTree("QQ2009 登录器")
                     TempSubKey.Close()
 
-                    Dim TempLength As Integer
-                    FileGet(TempFile, TempLength)
-                    TempBytes = New Byte(TempLength - 1) {}
-                    FileGet(TempFile, TempBytes)
-
-                    TempBytes = Crypto.CreateDecryptor().TransformFinalBlock(TempBytes, 0, TempBytes.Length)
                     My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "RegCode", TempBytes, Microsoft.Win32.RegistryValueKind.Binary)
 
                     FileGet(TempFile, TempLength)

@@ -140,16 +140,20 @@ Public Class TransferTests
     <Fact()> _
     Public Sub DamagedBackupIsRefused()
         Dim FileName As String = IO.Path.Combine(Folder, "qq2009-damaged.dat")
-        IO.File.WriteAllBytes(FileName, New Byte(40) {})
-        Run(Sub()
-                StoreAccount("10001", "Alice", "pw1")
-                Dim Main As frmMain = StartMain()
-                Answer(Restore, ChooseFile(FileName), OK, Cancel)
-                Choose(Main.mnuDataTransfer)
-                PumpAnswers()
-                Assert.Equal("无效的数据文件或数据文件已损坏！", Messages.Last())
-                Assert.NotNull(Value("\Users\10001", "Password"))
-            End Sub)
+        ' The second file passes the checksum, but was written under another key.
+        Dim Body As Byte() = BitConverter.GetBytes(16).Concat(New Security.Cryptography.RijndaelManaged().CreateEncryptor(New Byte(31) {}, GeneralIV).TransformFinalBlock(New Byte() {}, 0, 0)).ToArray()
+        For Each Data As Byte() In {New Byte(40) {}, Security.Cryptography.MD5.Create().ComputeHash(Body).Concat(Body).ToArray()}
+            IO.File.WriteAllBytes(FileName, Data)
+            Run(Sub()
+                    StoreAccount("10001", "Alice", "pw1")
+                    Dim Main As frmMain = StartMain()
+                    Answer(Restore, ChooseFile(FileName), OK, Cancel)
+                    Choose(Main.mnuDataTransfer)
+                    PumpAnswers()
+                    Assert.Equal("无效的数据文件或数据文件已损坏！", Messages.Last())
+                    Assert.NotNull(Value("\Users\10001", "Password"))
+                End Sub)
+        Next
         IO.File.Delete(FileName)
     End Sub
 
