@@ -7,10 +7,9 @@ Public Class frmAbout
         On Error Resume Next
         labProductName.Text = Application.ProductName
         labVersion.Text = "版本:" & Application.ProductVersion
-        ' Labels auto-size to the new text first; centring measures against the form's outer
-        ' Width.
-        labProductName.Left = CInt((Me.Width - labProductName.Width) / 2)
-        labVersion.Left = CInt((Me.Width - labVersion.Width) / 2)
+        ' Labels auto-size to the new text first, then are centred in the client area.
+        labProductName.Left = CInt((Me.ClientSize.Width - labProductName.Width) / 2)
+        labVersion.Left = CInt((Me.ClientSize.Width - labVersion.Width) / 2)
     End Sub
 
     Private Sub frmAbout_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown

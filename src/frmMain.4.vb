@@ -319,6 +319,8 @@ Partial Public Class frmMain
                         Dim Root As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\Soul\QQ2009 登录器\Users")
                         For Each Item As ListViewItem In Sel
                             Root.DeleteSubKeyTree(CType(Item.Tag, QQAccount).Account)
+                            cboSearch.AutoCompleteCustomSource.Remove(CType(Item.Tag, QQAccount).Account)
+                            cboSearch.AutoCompleteCustomSource.Remove(CType(Item.Tag, QQAccount).Nickname)
                             lvAccounts.Items.Remove(Item)
                         Next
                         Root.Close()

@@ -291,8 +291,8 @@ Partial Public Class frmMain
                         Me.cboSearch.AutoCompleteCustomSource.Add(Account.Nickname)
                         Me.cboSearch.AutoCompleteCustomSource.Add(Account.Account)
                     End If
-                    UserKey.Close()
                 End If
+                UserKey.Close()
             Next User
 
             RootKey.Close()
