@@ -104,17 +104,17 @@ Public Class frmAddAccount
             Exit Sub
         End If
 
-        Dim Temp As New ListViewItem
-        Temp.Tag = NewAccount
-        Temp.ImageKey = "Offline"
-        Temp.Text = NewAccount.Nickname
-        Temp.SubItems.Add(NewAccount.Account)
-        Temp.SubItems.Add(String.Empty)
-        frmMain.lvAccounts.Items.Add(Temp)
+        Dim NewItem As New ListViewItem
+        NewItem.Tag = NewAccount
+        NewItem.ImageKey = "Offline"
+        NewItem.Text = NewAccount.Nickname
+        NewItem.SubItems.Add(NewAccount.Account)
+        NewItem.SubItems.Add(String.Empty)
+        frmMain.lvAccounts.Items.Add(NewItem)
         frmMain.lvAccounts.SelectedItems.Clear()
-        Temp.Focused = True
-        Temp.Selected = True
-        Temp.EnsureVisible()
+        NewItem.Focused = True
+        NewItem.Selected = True
+        NewItem.EnsureVisible()
 
         frmMain.cboSearch.AutoCompleteCustomSource.Add(NewAccount.Nickname)
         frmMain.cboSearch.AutoCompleteCustomSource.Add(NewAccount.Account)

@@ -101,26 +101,26 @@ Public Class frmDataTransfer
                     End If
                     My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "AdminPassword", TempBytes, Microsoft.Win32.RegistryValueKind.Binary)
 
-                    Dim TempByte As Short
-                    FileGet(TempFile, TempByte)
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "AutoRun", TempByte <> 0, Microsoft.Win32.RegistryValueKind.DWord)
+                    Dim TempBoolean As Short
+                    FileGet(TempFile, TempBoolean)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "AutoRun", TempBoolean <> 0, Microsoft.Win32.RegistryValueKind.DWord)
 
-                    Dim TempFlagsKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
-                    If TempByte <> 0 Then
-                        TempFlagsKey.SetValue("QQ2009 登录器", Application.ExecutablePath, Microsoft.Win32.RegistryValueKind.String)
+                    Dim TempRunKey As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
+                    If TempBoolean <> 0 Then
+                        TempRunKey.SetValue("QQ2009 登录器", Application.ExecutablePath, Microsoft.Win32.RegistryValueKind.String)
                     Else
-                        TempFlagsKey.DeleteValue("QQ2009 登录器", False)
+                        TempRunKey.DeleteValue("QQ2009 登录器", False)
                     End If
-                    TempFlagsKey.Close()
+                    TempRunKey.Close()
 
-                    FileGet(TempFile, TempByte)
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "EnableSound", TempByte <> 0, Microsoft.Win32.RegistryValueKind.DWord)
+                    FileGet(TempFile, TempBoolean)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "EnableSound", TempBoolean <> 0, Microsoft.Win32.RegistryValueKind.DWord)
 
-                    FileGet(TempFile, TempByte)
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "AutoExit", TempByte <> 0, Microsoft.Win32.RegistryValueKind.DWord)
+                    FileGet(TempFile, TempBoolean)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "AutoExit", TempBoolean <> 0, Microsoft.Win32.RegistryValueKind.DWord)
 
-                    FileGet(TempFile, TempByte)
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "AutoExitPrompt", TempByte <> 0, Microsoft.Win32.RegistryValueKind.DWord)
+                    FileGet(TempFile, TempBoolean)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "AutoExitPrompt", TempBoolean <> 0, Microsoft.Win32.RegistryValueKind.DWord)
 
                     FileGet(TempFile, TempLength)
                     My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "QQVersion", TempLength, Microsoft.Win32.RegistryValueKind.DWord)
@@ -154,23 +154,23 @@ Public Class frmDataTransfer
                     FileGet(TempFile, TempLength)
                     My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "FixedCustomLoginStatus", TempLength, Microsoft.Win32.RegistryValueKind.DWord)
 
-                    FileGet(TempFile, TempByte)
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "Toolbar", TempByte <> 0, Microsoft.Win32.RegistryValueKind.DWord)
+                    FileGet(TempFile, TempBoolean)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "Toolbar", TempBoolean <> 0, Microsoft.Win32.RegistryValueKind.DWord)
 
-                    FileGet(TempFile, TempByte)
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "Statusbar", TempByte <> 0, Microsoft.Win32.RegistryValueKind.DWord)
+                    FileGet(TempFile, TempBoolean)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "Statusbar", TempBoolean <> 0, Microsoft.Win32.RegistryValueKind.DWord)
 
                     FileGet(TempFile, TempLength)
                     My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "View", TempLength, Microsoft.Win32.RegistryValueKind.DWord)
 
-                    FileGet(TempFile, TempByte)
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "TopMost", TempByte <> 0, Microsoft.Win32.RegistryValueKind.DWord)
+                    FileGet(TempFile, TempBoolean)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "TopMost", TempBoolean <> 0, Microsoft.Win32.RegistryValueKind.DWord)
 
-                    FileGet(TempFile, TempByte)
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "LoginMinimize", TempByte <> 0, Microsoft.Win32.RegistryValueKind.DWord)
+                    FileGet(TempFile, TempBoolean)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "LoginMinimize", TempBoolean <> 0, Microsoft.Win32.RegistryValueKind.DWord)
 
-                    FileGet(TempFile, TempByte)
-                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "MinimizedHide", TempByte <> 0, Microsoft.Win32.RegistryValueKind.DWord)
+                    FileGet(TempFile, TempBoolean)
+                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "MinimizedHide", TempBoolean <> 0, Microsoft.Win32.RegistryValueKind.DWord)
 
                     FileGet(TempFile, TempLength)
                     My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "NicknameColumnWidth", TempLength, Microsoft.Win32.RegistryValueKind.DWord)

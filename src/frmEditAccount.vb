@@ -63,14 +63,14 @@ Public Class frmEditAccount
             Dim reg As RegistryKey
 
             ' 加密密码
-            Dim rm As New RijndaelManaged
-            Dim PcBtyes() As Byte = Encoding.UTF8.GetBytes(.Password)
+            Dim Crypto As New RijndaelManaged
+            Dim PasswordBytes() As Byte = Encoding.UTF8.GetBytes(.Password)
 
             ' 存储
             reg = My.Computer.Registry.LocalMachine.CreateSubKey("SOFTWARE\Soul\QQ2009 登录器\Users\" & .Account)
             ' Only the password is encrypted; reading it back needs the same AdminPasswordKey and
             ' GeneralIV.
-            reg.SetValue("Password", rm.CreateEncryptor(AdminPasswordKey, GeneralIV).TransformFinalBlock(PcBtyes, 0, PcBtyes.Length), RegistryValueKind.Binary)
+            reg.SetValue("Password", Crypto.CreateEncryptor(AdminPasswordKey, GeneralIV).TransformFinalBlock(PasswordBytes, 0, PasswordBytes.Length), RegistryValueKind.Binary)
             reg.SetValue("Status", .Status, RegistryValueKind.DWord)
             reg.SetValue("Nickname", Encoding.UTF8.GetBytes(.Nickname), RegistryValueKind.Binary)
             reg.SetValue("Remark", Encoding.UTF8.GetBytes(.Remark), RegistryValueKind.Binary)

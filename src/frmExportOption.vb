@@ -3,7 +3,7 @@ Option Strict On
 Public Class frmExportOption
     Public Area As ExportArea
 
-    Private Sub frmExportArea_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmExportOption_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         On Error Resume Next
         rbSelected.Focus()
         Me.TopMost = frmMain.TopMost

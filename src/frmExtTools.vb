@@ -10,10 +10,10 @@ Public Class frmExtTools
         On Error Resume Next
         ' With nothing selected every action is disabled; otherwise Run and Stop are mutually
         ' exclusive by running state.
-        Dim boolOutput As Boolean = (Me.lvList.SelectedItems.Count > 0)
-        If (boolOutput = True) Then
-            Dim item As ToolItem = Me.lvList.SelectedItems(0).Tag
-            If (item.IsRunning = True) Then
+        Dim HasSelect As Boolean = (Me.lvList.SelectedItems.Count > 0)
+        If (HasSelect = True) Then
+            Dim Tool As ToolItem = Me.lvList.SelectedItems(0).Tag
+            If (Tool.IsRunning = True) Then
                 Me.cmRun.Enabled = False
                 Me.cmStop.Enabled = True
             Else
@@ -24,15 +24,15 @@ Public Class frmExtTools
             Me.cmRun.Enabled = False
             Me.cmStop.Enabled = False
         End If
-        Me.cmProp.Enabled = boolOutput
+        Me.cmProp.Enabled = HasSelect
     End Sub
 
 
     Private Sub cmRun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmRun.Click
         Try
             ' SelectedItems(0) throws when nothing is selected; the error is shown to the user.
-            Dim item As ToolItem = Me.lvList.SelectedItems(0).Tag
-            item.Run()
+            Dim Tool As ToolItem = Me.lvList.SelectedItems(0).Tag
+            Tool.Run()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
@@ -40,8 +40,8 @@ Public Class frmExtTools
 
     Private Sub cmStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmStop.Click
         Try
-            Dim item As ToolItem = Me.lvList.SelectedItems(0).Tag
-            item.Stop()
+            Dim Tool As ToolItem = Me.lvList.SelectedItems(0).Tag
+            Tool.Stop()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
@@ -53,18 +53,18 @@ Public Class frmExtTools
     ''' </summary>
     Private Sub tmrStatus_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrStatus.Tick
         On Error Resume Next
-        Dim item As ToolItem
-        For Each ListViewItem As ListViewItem In Me.lvList.Items
-            item = ListViewItem.Tag
-            If (item.IsRunning = True) Then
+        Dim Tool As ToolItem
+        For Each Item As ListViewItem In Me.lvList.Items
+            Tool = Item.Tag
+            If (Tool.IsRunning = True) Then
                 ' Column 2 is the state column; its text is written only when it changes, so rows
                 ' that stayed the same are not repainted on every tick.
-                If (ListViewItem.SubItems(2).Text <> "已启动") Then
-                    ListViewItem.SubItems(2).Text = "已启动"
+                If (Item.SubItems(2).Text <> "已启动") Then
+                    Item.SubItems(2).Text = "已启动"
                 End If
             Else
-                If (ListViewItem.SubItems(2).Text <> String.Empty) Then
-                    ListViewItem.SubItems(2).Text = String.Empty
+                If (Item.SubItems(2).Text <> String.Empty) Then
+                    Item.SubItems(2).Text = String.Empty
                 End If
             End If
         Next

@@ -59,23 +59,23 @@ Public Class frmImportPreview
 
     Private Sub cmAccounts_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles cmAccounts.Opening
         On Error Resume Next
-        Dim IsMoreThan0 As Boolean = lvAccounts.SelectedItems.Count > 0
-        cmEditAccount.Enabled = IsMoreThan0
-        cmRemoveAccount.Enabled = IsMoreThan0
-        cmSetAccountPassword.Enabled = IsMoreThan0
+        Dim HasSelect As Boolean = lvAccounts.SelectedItems.Count > 0
+        cmEditAccount.Enabled = HasSelect
+        cmRemoveAccount.Enabled = HasSelect
+        cmSetAccountPassword.Enabled = HasSelect
     End Sub
 
     Private Sub cmSetAccountPassword_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmSetAccountPassword.Click
         On Error Resume Next
         If frmSinglePassword.ShowDialog = Windows.Forms.DialogResult.OK Then
             For Each li As ListViewItem In lvAccounts.SelectedItems
-                Dim qqa As QQAccount = li.Tag
+                Dim Account As QQAccount = li.Tag
                 ' With chkApplyNotPassowrd checked, accounts that already have a password keep it.
                 ' Otherwise every selected account is overwritten.
-                If Len(qqa.Password) > 0 AndAlso frmSinglePassword.chkApplyNotPassowrd.Checked Then
+                If Len(Account.Password) > 0 AndAlso frmSinglePassword.chkApplyNotPassowrd.Checked Then
                     Continue For
                 Else
-                    qqa.Password = frmSinglePassword.txtPassword.Text
+                    Account.Password = frmSinglePassword.txtPassword.Text
                     li.ForeColor = Color.Green
                     li.SubItems(2).Text = "没问题，可以导入。"
                 End If

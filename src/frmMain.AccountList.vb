@@ -134,8 +134,8 @@ Partial Public Class frmMain
                     lvAccounts.SelectedItems.Clear()
                     For Each i As ListViewItem In lvAccounts.Items
                         ' Ctrl+0 to Ctrl+4 select accounts whose flag of that index is nonzero.
-                        Dim Item As QQAccount = CType(i.Tag, QQAccount)
-                        If Item.FlagsState(0) <> 0 Then i.Selected = True
+                        Dim Account As QQAccount = CType(i.Tag, QQAccount)
+                        If Account.FlagsState(0) <> 0 Then i.Selected = True
                     Next
                     If lvAccounts.SelectedItems.Count > 0 Then
                         ' Focus moves to the first match and the list scrolls to it.
@@ -148,8 +148,8 @@ Partial Public Class frmMain
                 Case Keys.D1
                     lvAccounts.SelectedItems.Clear()
                     For Each i As ListViewItem In lvAccounts.Items
-                        Dim Item As QQAccount = CType(i.Tag, QQAccount)
-                        If Item.FlagsState(1) <> 0 Then i.Selected = True
+                        Dim Account As QQAccount = CType(i.Tag, QQAccount)
+                        If Account.FlagsState(1) <> 0 Then i.Selected = True
                     Next
                     If lvAccounts.SelectedItems.Count > 0 Then
                         With lvAccounts.SelectedItems(0)
@@ -161,8 +161,8 @@ Partial Public Class frmMain
                 Case Keys.D2
                     lvAccounts.SelectedItems.Clear()
                     For Each i As ListViewItem In lvAccounts.Items
-                        Dim Item As QQAccount = CType(i.Tag, QQAccount)
-                        If Item.FlagsState(2) <> 0 Then i.Selected = True
+                        Dim Account As QQAccount = CType(i.Tag, QQAccount)
+                        If Account.FlagsState(2) <> 0 Then i.Selected = True
                     Next
                     If lvAccounts.SelectedItems.Count > 0 Then
                         With lvAccounts.SelectedItems(0)
@@ -174,8 +174,8 @@ Partial Public Class frmMain
                 Case Keys.D3
                     lvAccounts.SelectedItems.Clear()
                     For Each i As ListViewItem In lvAccounts.Items
-                        Dim Item As QQAccount = CType(i.Tag, QQAccount)
-                        If Item.FlagsState(3) <> 0 Then i.Selected = True
+                        Dim Account As QQAccount = CType(i.Tag, QQAccount)
+                        If Account.FlagsState(3) <> 0 Then i.Selected = True
                     Next
                     If lvAccounts.SelectedItems.Count > 0 Then
                         With lvAccounts.SelectedItems(0)
@@ -187,8 +187,8 @@ Partial Public Class frmMain
                 Case Keys.D4
                     lvAccounts.SelectedItems.Clear()
                     For Each i As ListViewItem In lvAccounts.Items
-                        Dim Item As QQAccount = CType(i.Tag, QQAccount)
-                        If Item.FlagsState(4) <> 0 Then i.Selected = True
+                        Dim Account As QQAccount = CType(i.Tag, QQAccount)
+                        If Account.FlagsState(4) <> 0 Then i.Selected = True
                     Next
                     If lvAccounts.SelectedItems.Count > 0 Then
                         With lvAccounts.SelectedItems(0)
@@ -200,10 +200,10 @@ Partial Public Class frmMain
                 Case Keys.D5
                     lvAccounts.SelectedItems.Clear()
                     For Each i As ListViewItem In lvAccounts.Items
-                        Dim Item As QQAccount = CType(i.Tag, QQAccount)
+                        Dim Account As QQAccount = CType(i.Tag, QQAccount)
                         ' Ctrl+5 to Ctrl+9 match on the value of flag 5 rather than nonzero. For
                         ' example, Ctrl+7 selects accounts whose FlagsState(5) is 2.
-                        If Item.FlagsState(5) = 0 Then i.Selected = True
+                        If Account.FlagsState(5) = 0 Then i.Selected = True
                     Next
                     If lvAccounts.SelectedItems.Count > 0 Then
                         With lvAccounts.SelectedItems(0)
@@ -215,8 +215,8 @@ Partial Public Class frmMain
                 Case Keys.D6
                     lvAccounts.SelectedItems.Clear()
                     For Each i As ListViewItem In lvAccounts.Items
-                        Dim Item As QQAccount = CType(i.Tag, QQAccount)
-                        If Item.FlagsState(5) = 1 Then i.Selected = True
+                        Dim Account As QQAccount = CType(i.Tag, QQAccount)
+                        If Account.FlagsState(5) = 1 Then i.Selected = True
                     Next
                     If lvAccounts.SelectedItems.Count > 0 Then
                         With lvAccounts.SelectedItems(0)
@@ -228,8 +228,8 @@ Partial Public Class frmMain
                 Case Keys.D7
                     lvAccounts.SelectedItems.Clear()
                     For Each i As ListViewItem In lvAccounts.Items
-                        Dim Item As QQAccount = CType(i.Tag, QQAccount)
-                        If Item.FlagsState(5) = 2 Then i.Selected = True
+                        Dim Account As QQAccount = CType(i.Tag, QQAccount)
+                        If Account.FlagsState(5) = 2 Then i.Selected = True
                     Next
                     If lvAccounts.SelectedItems.Count > 0 Then
                         With lvAccounts.SelectedItems(0)
@@ -241,8 +241,8 @@ Partial Public Class frmMain
                 Case Keys.D8
                     lvAccounts.SelectedItems.Clear()
                     For Each i As ListViewItem In lvAccounts.Items
-                        Dim Item As QQAccount = CType(i.Tag, QQAccount)
-                        If Item.FlagsState(5) = 3 Then i.Selected = True
+                        Dim Account As QQAccount = CType(i.Tag, QQAccount)
+                        If Account.FlagsState(5) = 3 Then i.Selected = True
                     Next
                     If lvAccounts.SelectedItems.Count > 0 Then
                         With lvAccounts.SelectedItems(0)
@@ -254,8 +254,8 @@ Partial Public Class frmMain
                 Case Keys.D9
                     lvAccounts.SelectedItems.Clear()
                     For Each i As ListViewItem In lvAccounts.Items
-                        Dim Item As QQAccount = CType(i.Tag, QQAccount)
-                        If Item.FlagsState(5) = 4 Then i.Selected = True
+                        Dim Account As QQAccount = CType(i.Tag, QQAccount)
+                        If Account.FlagsState(5) = 4 Then i.Selected = True
                     Next
                     If lvAccounts.SelectedItems.Count > 0 Then
                         With lvAccounts.SelectedItems(0)
@@ -515,8 +515,8 @@ Partial Public Class frmMain
         If LoginQueue.Count = 0 Then
             ' The working set is trimmed at most once every 12 minutes, and only while no logins
             ' are queued. Passing -1 for both sizes asks Windows to trim it.
-            If Now - var_GC > [TimeSpan].FromMinutes(12) Then
-                var_GC = Now
+            If Now - LastWorkingSetTrim > [TimeSpan].FromMinutes(12) Then
+                LastWorkingSetTrim = Now
                 SetProcessWorkingSetSize(Process.GetCurrentProcess.Handle, -1, -1)
             End If
         Else

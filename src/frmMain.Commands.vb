@@ -5,7 +5,7 @@ Partial Public Class frmMain
 
         On Error Resume Next
 
-        Dim lstv_LV As ListView.SelectedListViewItemCollection = Me.lvAccounts.SelectedItems
+        Dim Sel As ListView.SelectedListViewItemCollection = Me.lvAccounts.SelectedItems
         Dim CurAccount As QQAccount
         Dim CurLVItem As ListViewItem
 
@@ -15,7 +15,7 @@ Partial Public Class frmMain
 
             Case CheckState.Checked  '// Checked -> UnChecked
 
-                For Each CurLVItem In lstv_LV
+                For Each CurLVItem In Sel
 
                     CurAccount = CurLVItem.Tag
                     CurAccount.FlagsState(2) = 0
@@ -28,7 +28,7 @@ Partial Public Class frmMain
 
             Case Else  '// UnChecked -> Checked
 
-                For Each CurLVItem In lstv_LV
+                For Each CurLVItem In Sel
 
                     CurAccount = CurLVItem.Tag
                     CurAccount.FlagsState(2) = 1
@@ -44,7 +44,7 @@ Partial Public Class frmMain
 
         On Error Resume Next
 
-        Dim lstv_LV As ListView.SelectedListViewItemCollection = Me.lvAccounts.SelectedItems
+        Dim Sel As ListView.SelectedListViewItemCollection = Me.lvAccounts.SelectedItems
         Dim CurAccount As QQAccount
         Dim CurLVItem As ListViewItem
 
@@ -53,7 +53,7 @@ Partial Public Class frmMain
 
             Case CheckState.Checked  '// Checked -> UnChecked
 
-                For Each CurLVItem In lstv_LV
+                For Each CurLVItem In Sel
 
                     CurAccount = CurLVItem.Tag
                     CurAccount.FlagsState(3) = 0
@@ -63,7 +63,7 @@ Partial Public Class frmMain
 
             Case Else  '// UnChecked -> Checked
 
-                For Each CurLVItem In lstv_LV
+                For Each CurLVItem In Sel
 
                     CurAccount = CurLVItem.Tag
                     CurAccount.FlagsState(3) = 1
@@ -79,7 +79,7 @@ Partial Public Class frmMain
 
         On Error Resume Next
 
-        Dim lstv_LV As ListView.SelectedListViewItemCollection = Me.lvAccounts.SelectedItems
+        Dim Sel As ListView.SelectedListViewItemCollection = Me.lvAccounts.SelectedItems
         Dim CurAccount As QQAccount
         Dim CurLVItem As ListViewItem
 
@@ -88,7 +88,7 @@ Partial Public Class frmMain
 
             Case CheckState.Checked  '// Checked -> UnChecked
 
-                For Each CurLVItem In lstv_LV
+                For Each CurLVItem In Sel
 
                     CurAccount = CurLVItem.Tag
                     CurAccount.FlagsState(4) = 0
@@ -98,7 +98,7 @@ Partial Public Class frmMain
 
             Case Else  '// UnChecked -> Checked
 
-                For Each CurLVItem In lstv_LV
+                For Each CurLVItem In Sel
 
                     CurAccount = CurLVItem.Tag
                     CurAccount.FlagsState(4) = 1
@@ -201,7 +201,7 @@ Partial Public Class frmMain
 
     Private Sub mnuAccountsImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAccountsImport.Click
 
-        Dim lngInvalidItemsCount As Integer
+        Dim PreviewItemsCount As Integer
 
         Dim fdSourceFile As New OpenFileDialog
 
@@ -249,7 +249,7 @@ Partial Public Class frmMain
 
                                 ' Jumps to the label just before Loop, so this line adds no row
                                 ' and reading carries on with the next line.
-                                GoTo UnvalidAccount
+                                GoTo InvalidAccount
 
                             Else
 
@@ -273,7 +273,7 @@ Partial Public Class frmMain
 
                             If Len(strLineValue(0)) = 0 Then
 
-                                GoTo UnvalidAccount
+                                GoTo InvalidAccount
 
                             Else
 
@@ -310,7 +310,7 @@ Partial Public Class frmMain
 
                             If Len(strLineValue(1)) = 0 Then
 
-                                GoTo UnvalidAccount
+                                GoTo InvalidAccount
 
                             Else
 
@@ -348,22 +348,22 @@ Partial Public Class frmMain
                         ' Grows the preview array by one slot per accepted line. The counter ends
                         ' up as the number of preview rows, red and green alike. Example: three
                         ' rows give an array of length 3 and a counter of 3.
-                        ReDim Preserve lviPreviewItems(lngInvalidItemsCount)
-                        lviPreviewItems(lngInvalidItemsCount) = CurTempLVItem
-                        lngInvalidItemsCount += 1
+                        ReDim Preserve lviPreviewItems(PreviewItemsCount)
+                        lviPreviewItems(PreviewItemsCount) = CurTempLVItem
+                        PreviewItemsCount += 1
 
                     End If
 
                 End If
 
-UnvalidAccount:
+InvalidAccount:
 
             Loop
 
             frSourceFile.Close()
 
             ' The file is already closed here, so returning early leaves nothing open.
-            If lngInvalidItemsCount = 0 Then
+            If PreviewItemsCount = 0 Then
 
                 Call MsgBox("没有可导入的任何帐号！", MsgBoxStyle.Information)
                 Exit Sub
@@ -394,11 +394,11 @@ UnvalidAccount:
                 ' this.
                 Me.lvAccounts.SelectedItems.Clear()
 
-                Dim rijKey As New Security.Cryptography.RijndaelManaged
+                Dim Crypto As New Security.Cryptography.RijndaelManaged
                 Dim CurLvItem As ListViewItem
 
-                rijKey.IV = GeneralIV
-                rijKey.Key = AdminPasswordKey
+                Crypto.IV = GeneralIV
+                Crypto.Key = AdminPasswordKey
 
                 For Each CurLvItem In frmImportPreview.lvAccounts.Items
 
@@ -414,7 +414,7 @@ UnvalidAccount:
                     ' the default PKCS7 padding and 16-byte blocks, the ciphertext rounds up to
                     ' the next multiple of 16. Example: an 8-byte password gives 16 bytes, and a
                     ' 16-byte password gives 32.
-                    regUserInfo.SetValue("Password", rijKey.CreateEncryptor.TransformFinalBlock(bytPasswordSource, 0, bytPasswordSource.Length), Microsoft.Win32.RegistryValueKind.Binary)
+                    regUserInfo.SetValue("Password", Crypto.CreateEncryptor.TransformFinalBlock(bytPasswordSource, 0, bytPasswordSource.Length), Microsoft.Win32.RegistryValueKind.Binary)
                     ' Text fields are stored as UTF-8 bytes in Binary values, so readers must
                     ' decode them as UTF-8. Status is stored as a DWord.
                     regUserInfo.SetValue("Nickname", System.Text.Encoding.UTF8.GetBytes(AccountInfo.Nickname), Microsoft.Win32.RegistryValueKind.Binary)
@@ -477,10 +477,10 @@ Skip:
                 Else
 
                     ' Focuses the first selected row and scrolls it into view.
-                    Dim CurQQFriendItem As ListViewItem = Me.lvAccounts.SelectedItems(0)
+                    Dim FirstSelectedItem As ListViewItem = Me.lvAccounts.SelectedItems(0)
 
-                    CurQQFriendItem.Focused = True
-                    CurQQFriendItem.EnsureVisible()
+                    FirstSelectedItem.Focused = True
+                    FirstSelectedItem.EnsureVisible()
 
                     Call MsgBox("成功导入了 " & Me.lvAccounts.SelectedItems.Count & " 个帐号！", MsgBoxStyle.Information)
 
@@ -529,12 +529,12 @@ Skip:
 
                 End Try
 
-                Dim lvielmItem As ListViewItem
+                Dim lviElmItem As ListViewItem
                 Dim CurAccount As QQAccount
 
-                For Each lvielmItem In Me.lvAccounts.Items
+                For Each lviElmItem In Me.lvAccounts.Items
 
-                    CurAccount = lvielmItem.Tag
+                    CurAccount = lviElmItem.Tag
 
                     ' Writes the same nickname----account----password form that import reads as
                     ' three fields, so an exported file imports back with its nicknames.

@@ -109,7 +109,7 @@ Partial Public Class frmMain
 
         On Error Resume Next
 
-        Dim rm As New RijndaelManaged
+        Dim Crypto As New RijndaelManaged
         Dim Temp() As Byte = DirectCast(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器", "AdminPassword", Nothing), Byte())
 
         Me.niTray.Visible = True
@@ -118,7 +118,7 @@ Partial Public Class frmMain
             AdminPasswordKey = New Byte(31) {}
             HasAdminLogin = True
         Else
-            Temp = rm.CreateDecryptor(SystemKey, GeneralIV).TransformFinalBlock(Temp, 0, Temp.Length)
+            Temp = Crypto.CreateDecryptor(SystemKey, GeneralIV).TransformFinalBlock(Temp, 0, Temp.Length)
             AdminPassword = Encoding.UTF8.GetString(Temp)
             AdminPasswordKey = SHA256.Create.ComputeHash(Temp)
             HasAdminLogin = (frmAdminLogin.ShowDialog() = Windows.Forms.DialogResult.OK)
@@ -243,8 +243,8 @@ Partial Public Class frmMain
                     Me.tsbLogin.Text = "登录 QQ"
             End Select
 
-            rm.IV = GeneralIV
-            rm.Key = AdminPasswordKey
+            Crypto.IV = GeneralIV
+            Crypto.Key = AdminPasswordKey
 
             Dim RootKey As Microsoft.Win32.RegistryKey = SubKey.CreateSubKey("Users")
 
@@ -254,7 +254,7 @@ Partial Public Class frmMain
                 Account.Account = User
                 Temp = DirectCast(UserKey.GetValue("Password", Nothing), Byte())
                 If Not Temp Is Nothing AndAlso Temp.Length <> 0 Then
-                    Account.Password = Encoding.UTF8.GetString(rm.CreateDecryptor.TransformFinalBlock(Temp, 0, Temp.Length))
+                    Account.Password = Encoding.UTF8.GetString(Crypto.CreateDecryptor.TransformFinalBlock(Temp, 0, Temp.Length))
                     If Len(Account.Password) > 0 Then
                         Account.Status = CType(UserKey.GetValue("Status", Account.Status), QQStatus)
                         Temp = DirectCast(UserKey.GetValue("Nickname", Nothing), Byte())

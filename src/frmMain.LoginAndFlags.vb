@@ -88,8 +88,8 @@ Partial Public Class frmMain
     Private Sub mnuAccountFlags_DropDownOpening(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAccountFlags.DropDownOpening
         On Error Resume Next
 
-        Dim Temp As ListView.SelectedListViewItemCollection = lvAccounts.SelectedItems
-        Dim Num As Integer = Temp.Count
+        Dim Sel As ListView.SelectedListViewItemCollection = lvAccounts.SelectedItems
+        Dim Num As Integer = Sel.Count
 
         ' The reset item is enabled while accounts are selected.
         mnuResetAccountFlags.Enabled = Num > 0
@@ -105,10 +105,10 @@ Partial Public Class frmMain
             Dim Flag2(0 To Num - 1) As Boolean
             Dim Flag3(0 To Num - 1) As Boolean
             Dim Flag4(0 To Num - 1) As Boolean
-            Dim ExpColor(0 To Num - 1) As Byte
+            Dim ColorIndex(0 To Num - 1) As Byte
 
             For i As Integer = 0 To Num - 1
-                Dim Acc As QQAccount = CType(Temp.Item(i).Tag, QQAccount)
+                Dim Acc As QQAccount = CType(Sel.Item(i).Tag, QQAccount)
 
                 ' CBool treats any non-zero byte as True, so a stored 2 counts as set.
                 Flag0(i) = CBool(Acc.FlagsState(0))
@@ -118,7 +118,7 @@ Partial Public Class frmMain
                 Flag4(i) = CBool(Acc.FlagsState(4))
                 ' Byte 5 holds a colour index rather than an on/off mark. Values 0 to 4 map to
                 ' items 5 to 9.
-                ExpColor(i) = Acc.FlagsState(5)
+                ColorIndex(i) = Acc.FlagsState(5)
             Next
 
             If Array.TrueForAll(Flag0, AddressOf AllIsTrue) Then
@@ -171,19 +171,19 @@ Partial Public Class frmMain
             mnuAccountFlag8.Checked = False
             mnuAccountFlag9.Checked = False
 
-            If Array.TrueForAll(ExpColor, AddressOf AllIsNum0) Then
+            If Array.TrueForAll(ColorIndex, AddressOf AllIsNum0) Then
                 mnuAccountFlag5.Checked = True
             End If
-            If Array.TrueForAll(ExpColor, AddressOf AllIsNum1) Then
+            If Array.TrueForAll(ColorIndex, AddressOf AllIsNum1) Then
                 mnuAccountFlag6.Checked = True
             End If
-            If Array.TrueForAll(ExpColor, AddressOf AllIsNum2) Then
+            If Array.TrueForAll(ColorIndex, AddressOf AllIsNum2) Then
                 mnuAccountFlag7.Checked = True
             End If
-            If Array.TrueForAll(ExpColor, AddressOf AllIsNum3) Then
+            If Array.TrueForAll(ColorIndex, AddressOf AllIsNum3) Then
                 mnuAccountFlag8.Checked = True
             End If
-            If Array.TrueForAll(ExpColor, AddressOf AllIsNum4) Then
+            If Array.TrueForAll(ColorIndex, AddressOf AllIsNum4) Then
                 mnuAccountFlag9.Checked = True
             End If
         End If
@@ -254,11 +254,11 @@ Partial Public Class frmMain
     Private Sub mnuAccountFlag0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAccountFlag0.Click
         On Error Resume Next
 
-        Dim Temp As ListView.SelectedListViewItemCollection = lvAccounts.SelectedItems
+        Dim Sel As ListView.SelectedListViewItemCollection = lvAccounts.SelectedItems
 
         Select Case mnuAccountFlag0.CheckState
             Case CheckState.Checked
-                For Each Item As ListViewItem In Temp
+                For Each Item As ListViewItem In Sel
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     ' The byte is changed in memory, and then the whole FlagsState array is
@@ -271,7 +271,7 @@ Partial Public Class frmMain
                 Next
 
             Case Else
-                For Each Item As ListViewItem In Temp
+                For Each Item As ListViewItem In Sel
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(0) = 1
@@ -283,11 +283,11 @@ Partial Public Class frmMain
     Private Sub mnuAccountFlag1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAccountFlag1.Click
         On Error Resume Next
 
-        Dim Temp As ListView.SelectedListViewItemCollection = lvAccounts.SelectedItems
+        Dim Sel As ListView.SelectedListViewItemCollection = lvAccounts.SelectedItems
 
         Select Case mnuAccountFlag1.CheckState
             Case CheckState.Checked
-                For Each Item As ListViewItem In Temp
+                For Each Item As ListViewItem In Sel
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(1) = 0
@@ -295,7 +295,7 @@ Partial Public Class frmMain
                 Next
 
             Case Else
-                For Each Item As ListViewItem In Temp
+                For Each Item As ListViewItem In Sel
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(1) = 1
@@ -307,11 +307,11 @@ Partial Public Class frmMain
     Private Sub mnuAccountFlag2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAccountFlag2.Click
         On Error Resume Next
 
-        Dim Temp As ListView.SelectedListViewItemCollection = lvAccounts.SelectedItems
+        Dim Sel As ListView.SelectedListViewItemCollection = lvAccounts.SelectedItems
 
         Select Case mnuAccountFlag2.CheckState
             Case CheckState.Checked
-                For Each Item As ListViewItem In Temp
+                For Each Item As ListViewItem In Sel
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(2) = 0
@@ -319,7 +319,7 @@ Partial Public Class frmMain
                 Next
 
             Case Else
-                For Each Item As ListViewItem In Temp
+                For Each Item As ListViewItem In Sel
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(2) = 1
@@ -331,11 +331,11 @@ Partial Public Class frmMain
     Private Sub mnuAccountFlag3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAccountFlag3.Click
         On Error Resume Next
 
-        Dim Temp As ListView.SelectedListViewItemCollection = lvAccounts.SelectedItems
+        Dim Sel As ListView.SelectedListViewItemCollection = lvAccounts.SelectedItems
 
         Select Case mnuAccountFlag3.CheckState
             Case CheckState.Checked
-                For Each Item As ListViewItem In Temp
+                For Each Item As ListViewItem In Sel
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(3) = 0
@@ -343,7 +343,7 @@ Partial Public Class frmMain
                 Next
 
             Case Else
-                For Each Item As ListViewItem In Temp
+                For Each Item As ListViewItem In Sel
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(3) = 1
@@ -355,11 +355,11 @@ Partial Public Class frmMain
     Private Sub mnuAccountFlag4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAccountFlag4.Click
         On Error Resume Next
 
-        Dim Temp As ListView.SelectedListViewItemCollection = lvAccounts.SelectedItems
+        Dim Sel As ListView.SelectedListViewItemCollection = lvAccounts.SelectedItems
 
         Select Case mnuAccountFlag4.CheckState
             Case CheckState.Checked
-                For Each Item As ListViewItem In Temp
+                For Each Item As ListViewItem In Sel
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(4) = 0
@@ -367,7 +367,7 @@ Partial Public Class frmMain
                 Next
 
             Case Else
-                For Each Item As ListViewItem In Temp
+                For Each Item As ListViewItem In Sel
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(4) = 1
@@ -444,8 +444,8 @@ Partial Public Class frmMain
     Private Sub cmAccountFlags_DropDownOpening(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmAccountFlags.DropDownOpening
         On Error Resume Next
 
-        Dim Temp As ListView.SelectedListViewItemCollection = lvAccounts.SelectedItems
-        Dim Num As Integer = Temp.Count
+        Dim Sel As ListView.SelectedListViewItemCollection = lvAccounts.SelectedItems
+        Dim Num As Integer = Sel.Count
 
         ' This guard is needed for the same reason as in the main menu: TrueForAll on an empty
         ' array would check every item.
@@ -455,17 +455,17 @@ Partial Public Class frmMain
             Dim Flag2(0 To Num - 1) As Boolean
             Dim Flag3(0 To Num - 1) As Boolean
             Dim Flag4(0 To Num - 1) As Boolean
-            Dim ExpColor(0 To Num - 1) As Byte
+            Dim ColorIndex(0 To Num - 1) As Byte
 
             For i As Integer = 0 To Num - 1
-                Dim Acc As QQAccount = CType(Temp.Item(i).Tag, QQAccount)
+                Dim Acc As QQAccount = CType(Sel.Item(i).Tag, QQAccount)
 
                 Flag0(i) = CBool(Acc.FlagsState(0))
                 Flag1(i) = CBool(Acc.FlagsState(1))
                 Flag2(i) = CBool(Acc.FlagsState(2))
                 Flag3(i) = CBool(Acc.FlagsState(3))
                 Flag4(i) = CBool(Acc.FlagsState(4))
-                ExpColor(i) = Acc.FlagsState(5)
+                ColorIndex(i) = Acc.FlagsState(5)
             Next
 
             If Array.TrueForAll(Flag0, AddressOf AllIsTrue) Then
@@ -514,19 +514,19 @@ Partial Public Class frmMain
             cmAccountFlag8.Checked = False
             cmAccountFlag9.Checked = False
 
-            If Array.TrueForAll(ExpColor, AddressOf AllIsNum0) Then
+            If Array.TrueForAll(ColorIndex, AddressOf AllIsNum0) Then
                 cmAccountFlag5.Checked = True
             End If
-            If Array.TrueForAll(ExpColor, AddressOf AllIsNum1) Then
+            If Array.TrueForAll(ColorIndex, AddressOf AllIsNum1) Then
                 cmAccountFlag6.Checked = True
             End If
-            If Array.TrueForAll(ExpColor, AddressOf AllIsNum2) Then
+            If Array.TrueForAll(ColorIndex, AddressOf AllIsNum2) Then
                 cmAccountFlag7.Checked = True
             End If
-            If Array.TrueForAll(ExpColor, AddressOf AllIsNum3) Then
+            If Array.TrueForAll(ColorIndex, AddressOf AllIsNum3) Then
                 cmAccountFlag8.Checked = True
             End If
-            If Array.TrueForAll(ExpColor, AddressOf AllIsNum4) Then
+            If Array.TrueForAll(ColorIndex, AddressOf AllIsNum4) Then
                 cmAccountFlag9.Checked = True
             End If
         End If
@@ -539,11 +539,11 @@ Partial Public Class frmMain
     Private Sub cmAccountFlag0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmAccountFlag0.Click
         On Error Resume Next
 
-        Dim Temp As ListView.SelectedListViewItemCollection = lvAccounts.SelectedItems
+        Dim Sel As ListView.SelectedListViewItemCollection = lvAccounts.SelectedItems
 
         Select Case cmAccountFlag0.CheckState
             Case CheckState.Checked
-                For Each Item As ListViewItem In Temp
+                For Each Item As ListViewItem In Sel
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(0) = 0
@@ -551,7 +551,7 @@ Partial Public Class frmMain
                 Next
 
             Case Else
-                For Each Item As ListViewItem In Temp
+                For Each Item As ListViewItem In Sel
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(0) = 1
@@ -563,11 +563,11 @@ Partial Public Class frmMain
     Private Sub cmAccountFlag1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmAccountFlag1.Click
         On Error Resume Next
 
-        Dim Temp As ListView.SelectedListViewItemCollection = lvAccounts.SelectedItems
+        Dim Sel As ListView.SelectedListViewItemCollection = lvAccounts.SelectedItems
 
         Select Case cmAccountFlag1.CheckState
             Case CheckState.Checked
-                For Each Item As ListViewItem In Temp
+                For Each Item As ListViewItem In Sel
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(1) = 0
@@ -575,7 +575,7 @@ Partial Public Class frmMain
                 Next
 
             Case Else
-                For Each Item As ListViewItem In Temp
+                For Each Item As ListViewItem In Sel
                     Dim Acc As QQAccount = CType(Item.Tag, QQAccount)
 
                     Acc.FlagsState(1) = 1

@@ -123,7 +123,7 @@ Public Module modGlobal
     ''' <summary>
     ''' 上次整理工作集的时间
     ''' </summary>
-    Public var_GC As Date
+    Public LastWorkingSetTrim As Date
 
 #End Region
 
