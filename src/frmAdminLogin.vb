@@ -2,8 +2,7 @@ Public Class frmAdminLogin
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         On Error Resume Next
-        Dim Matched As Boolean = False
-        Matched = (txtPassword.Text = AdminPassword)
+        Dim Matched As Boolean = (txtPassword.Text = AdminPassword)
         If Matched Then
             DialogResult = Windows.Forms.DialogResult.OK
             Exit Sub

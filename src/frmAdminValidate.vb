@@ -22,8 +22,7 @@ Public Class frmAdminValidate
     Private FailCount As Integer
     Private Sub btnOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnOK.Click
         On Error Resume Next
-        Dim Matched As Boolean = False
-        Matched = (txtPassword.Text = AdminPassword)
+        Dim Matched As Boolean = (txtPassword.Text = AdminPassword)
         If Matched Then
             ' btnOK has no DialogResult of its own, so only these assignments close the dialog.
             DialogResult = Windows.Forms.DialogResult.OK

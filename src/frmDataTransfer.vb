@@ -22,7 +22,7 @@ Public Class frmDataTransfer
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
-        If rbRestore.Checked = True Then
+        If rbRestore.Checked Then
 
             '从文件中恢复用户数据
 
@@ -56,7 +56,7 @@ Public Class frmDataTransfer
                     TempVerifyBytes = New Byte(15) {}
                     FileGet(TempFile, TempVerifyBytes)
 
-                    TempBytes = New Byte(LOF(TempFile) - 17 + 1 - 1) {}
+                    TempBytes = New Byte(LOF(TempFile) - 17) {}
                     FileGet(TempFile, TempBytes)
                     TempBytes = Security.Cryptography.MD5.Create.ComputeHash(TempBytes)
                     For i As Integer = 0 To 15
@@ -304,13 +304,13 @@ Public Class frmDataTransfer
                     Next
 
                     If frmMain.tsbLogin.Image Is frmMain.tsmLoginQZone.Image Then
-                        FilePut(TempFile, 1)
+                        FilePut(TempFile, QQLoginMode.QZone)
                     ElseIf frmMain.tsbLogin.Image Is frmMain.tsmLoginQQAndQZone.Image Then
-                        FilePut(TempFile, 2)
+                        FilePut(TempFile, QQLoginMode.QQAndQZone)
                     ElseIf frmMain.tsbLogin.Image Is frmMain.tsmLoginCustom.Image Then
-                        FilePut(TempFile, 3)
+                        FilePut(TempFile, QQLoginMode.Custom)
                     Else
-                        FilePut(TempFile, 0)
+                        FilePut(TempFile, QQLoginMode.QQ)
                     End If
 
                     FilePut(TempFile, TempCustomLoginMode)
@@ -366,7 +366,7 @@ Public Class frmDataTransfer
 
                     Next
 
-                    TempBytes = New Byte(LOF(TempFile) - 17 + 1 - 1) {}
+                    TempBytes = New Byte(LOF(TempFile) - 17) {}
                     FileGet(TempFile, TempBytes, 17)
                     TempBytes = Security.Cryptography.MD5.Create.ComputeHash(TempBytes)
                     FilePut(TempFile, TempBytes, 1)

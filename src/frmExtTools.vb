@@ -11,9 +11,9 @@ Public Class frmExtTools
         ' With nothing selected every action is disabled; otherwise Run and Stop are mutually
         ' exclusive by running state.
         Dim HasSelect As Boolean = (Me.lvList.SelectedItems.Count > 0)
-        If (HasSelect = True) Then
+        If HasSelect Then
             Dim Tool As ToolItem = Me.lvList.SelectedItems(0).Tag
-            If (Tool.IsRunning = True) Then
+            If Tool.IsRunning Then
                 Me.cmRun.Enabled = False
                 Me.cmStop.Enabled = True
             Else
@@ -56,7 +56,7 @@ Public Class frmExtTools
         Dim Tool As ToolItem
         For Each Item As ListViewItem In Me.lvList.Items
             Tool = Item.Tag
-            If (Tool.IsRunning = True) Then
+            If Tool.IsRunning Then
                 ' Column 2 is the state column; its text is written only when it changes, so rows
                 ' that stayed the same are not repainted on every tick.
                 If (Item.SubItems(2).Text <> "已启动") Then

@@ -104,8 +104,6 @@ Public Class frmImportPreview
                     ' Delete reuses the menu handler, so it asks for the same confirmation.
                     cmRemoveAccount_Click(sender, e)
                 End If
-            Case Else
-
         End Select
     End Sub
 

@@ -328,7 +328,6 @@ Partial Public Class frmMain
                         labInformation.Text = lvAccounts.Items.Count & " 个帐号"
                     End If
                 End If
-            Case Else
         End Select
     End Sub
 
@@ -360,8 +359,7 @@ Partial Public Class frmMain
             vbNewLine & "备注:" & vbNewLine & Account.Remark
             ' The tip is set only when its text changes, so it is not reset on every mouse move
             ' over the same row.
-            If ttToolTip.GetToolTip(lvAccounts) = ToolTip Then
-            Else
+            If ttToolTip.GetToolTip(lvAccounts) <> ToolTip Then
                 ttToolTip.SetToolTip(lvAccounts, ToolTip)
             End If
         End If
@@ -478,14 +476,12 @@ Partial Public Class frmMain
             End If
         End If
         ' The label is set only when its text changes, so it is not rewritten on every tick.
-        If labInformation.Text = LoginInfo Then
-        Else
+        If labInformation.Text <> LoginInfo Then
             labInformation.Text = LoginInfo
         End If
         ' Only one finished login is taken per tick. Any others stay in LoginDequeue for later
         ' ticks.
-        If LoginDequeue.Count = 0 Then
-        Else
+        If LoginDequeue.Count > 0 Then
             Dim LoginComplete As QQAccount = LoginDequeue.Dequeue
             If LoginComplete.LoginInfo.Result Then
                 For Each Item As ListViewItem In lvAccounts.Items
@@ -515,11 +511,10 @@ Partial Public Class frmMain
         If LoginQueue.Count = 0 Then
             ' The working set is trimmed at most once every 12 minutes, and only while no logins
             ' are queued. Passing -1 for both sizes asks Windows to trim it.
-            If Now - LastWorkingSetTrim > [TimeSpan].FromMinutes(12) Then
+            If Now - LastWorkingSetTrim > TimeSpan.FromMinutes(12) Then
                 LastWorkingSetTrim = Now
                 SetProcessWorkingSetSize(Process.GetCurrentProcess.Handle, -1, -1)
             End If
-        Else
         End If
     End Sub
 End Class

@@ -225,7 +225,7 @@ Partial Public Class frmMain
 
             Dim lviPreviewItems() As ListViewItem = Nothing
 
-            Do Until frSourceFile.EndOfStream = True
+            Do Until frSourceFile.EndOfStream
 
                 ' Lines are trimmed, so blank or whitespace-only lines are skipped and never
                 ' counted.

@@ -40,7 +40,7 @@ Partial Public Class frmMain
             Result(index) = "原因未明确"
         End If
 
-        Return Join(Result, " | ") & " (错误代码:0x" & Hex(Reason).ToString.PadLeft(8, "0"c) & ") "
+        Return Join(Result, " | ") & " (错误代码:0x" & Hex(Reason).PadLeft(8, "0"c) & ") "
 
     End Function
 
@@ -298,7 +298,7 @@ Partial Public Class frmMain
             RootKey.Close()
             SubKey.Close()
 
-            Me.labInformation.Text = CStr(Me.lvAccounts.Items.Count) & " 个帐号"
+            Me.labInformation.Text = Me.lvAccounts.Items.Count & " 个帐号"
 
             LoadTools()
 

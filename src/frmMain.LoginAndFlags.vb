@@ -230,21 +230,13 @@ Partial Public Class frmMain
     Private Function AllIsTrue(ByVal Value As Boolean) As Boolean
         On Error Resume Next
 
-        If Value Then
-            Return True
-        Else
-            Return False
-        End If
+        Return Value
     End Function
 
     Private Function AllIsFalse(ByVal Value As Boolean) As Boolean
         On Error Resume Next
 
-        If Value Then
-            Return False
-        Else
-            Return True
-        End If
+        Return Not Value
     End Function
 
     ''' <summary>

@@ -59,14 +59,14 @@ Public Class frmOption
         With FileVersionInfo.GetVersionInfo(txtQQPath.Text)
             If .ProductMajorPart <> 1 Then Exit Sub
             Select Case .ProductMinorPart
-                Case 25 : cboQQVersion.SelectedIndex = 0
-                Case 26 : cboQQVersion.SelectedIndex = 1
-                Case 30 : cboQQVersion.SelectedIndex = 2
-                Case 31 : cboQQVersion.SelectedIndex = 3
-                Case 32 : cboQQVersion.SelectedIndex = 4
-                Case 40 : cboQQVersion.SelectedIndex = 5
-                Case 41 : cboQQVersion.SelectedIndex = 6
-                Case 45, 46 : cboQQVersion.SelectedIndex = 7
+                Case 25 : cboQQVersion.SelectedIndex = QQVersions.QQ2009
+                Case 26 : cboQQVersion.SelectedIndex = QQVersions.QQ2009SP1
+                Case 30 : cboQQVersion.SelectedIndex = QQVersions.QQ2009SP2
+                Case 31 : cboQQVersion.SelectedIndex = QQVersions.QQ2009SP3
+                Case 32 : cboQQVersion.SelectedIndex = QQVersions.QQ2009SP4
+                Case 40 : cboQQVersion.SelectedIndex = QQVersions.QQ2009SP5
+                Case 41 : cboQQVersion.SelectedIndex = QQVersions.QQ2009SP6
+                Case 45, 46 : cboQQVersion.SelectedIndex = QQVersions.QQ2010Beta
             End Select
         End With
     End Sub
@@ -81,14 +81,14 @@ Public Class frmOption
             With FileVersionInfo.GetVersionInfo(SelectQQFile.FileName)
                 If .ProductMajorPart <> 1 Then Exit Sub
                 Select Case .ProductMinorPart
-                    Case 25 : cboQQVersion.SelectedIndex = 0
-                    Case 26 : cboQQVersion.SelectedIndex = 1
-                    Case 30 : cboQQVersion.SelectedIndex = 2
-                    Case 31 : cboQQVersion.SelectedIndex = 3
-                    Case 32 : cboQQVersion.SelectedIndex = 4
-                    Case 40 : cboQQVersion.SelectedIndex = 5
-                    Case 41 : cboQQVersion.SelectedIndex = 6
-                    Case 45, 46 : cboQQVersion.SelectedIndex = 7
+                    Case 25 : cboQQVersion.SelectedIndex = QQVersions.QQ2009
+                    Case 26 : cboQQVersion.SelectedIndex = QQVersions.QQ2009SP1
+                    Case 30 : cboQQVersion.SelectedIndex = QQVersions.QQ2009SP2
+                    Case 31 : cboQQVersion.SelectedIndex = QQVersions.QQ2009SP3
+                    Case 32 : cboQQVersion.SelectedIndex = QQVersions.QQ2009SP4
+                    Case 40 : cboQQVersion.SelectedIndex = QQVersions.QQ2009SP5
+                    Case 41 : cboQQVersion.SelectedIndex = QQVersions.QQ2009SP6
+                    Case 45, 46 : cboQQVersion.SelectedIndex = QQVersions.QQ2010Beta
                 End Select
             End With
         End If
