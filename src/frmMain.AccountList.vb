@@ -2,8 +2,6 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
     Private Sub mnuEdit_DropDownOpening(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuEdit.DropDownOpening
-        ' With On Error Resume Next, a statement that fails is skipped and the next one runs. This
-        ' holds in every handler here.
         On Error Resume Next
         Dim HasSelect As Boolean = lvAccounts.SelectedItems.Count > 0
         mnuDeleteAccount.Enabled = HasSelect

@@ -20,8 +20,7 @@ Partial Public Class frmMain
                     CurAccount = CurLVItem.Tag
                     CurAccount.FlagsState(2) = 0
                     ' The whole FlagsState array is written back under the same per-account key
-                    ' that import creates. With On Error Resume Next, a failed write does not stop
-                    ' the remaining accounts.
+                    ' that import creates.
                     My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & CurAccount.Account, "FlagsState", CurAccount.FlagsState, Microsoft.Win32.RegistryValueKind.Binary)
 
                 Next

@@ -98,8 +98,6 @@ Partial Public Class frmMain
         ' would test as all-true and show Checked, and every colour item would be checked
         ' together. With nothing selected, the items keep whatever states they showed last time.
         If Num > 0 Then
-            ' An array declared with bounds 0 To Num - 1 holds exactly one slot per selected
-            ' account.
             Dim Flag0(0 To Num - 1) As Boolean
             Dim Flag1(0 To Num - 1) As Boolean
             Dim Flag2(0 To Num - 1) As Boolean
@@ -257,8 +255,6 @@ Partial Public Class frmMain
                     ' written as one REG_BINARY value under HKEY_LOCAL_MACHINE, in a key named
                     ' after the account. The other bytes are written back unchanged.
                     Acc.FlagsState(0) = 0
-                    ' Under On Error Resume Next, an error in this write does not stop the loop,
-                    ' and the remaining selected accounts are still processed.
                     My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Soul\QQ2009 登录器\Users\" & Acc.Account, "FlagsState", Acc.FlagsState, RegistryValueKind.Binary)
                 Next
 

@@ -6,7 +6,6 @@ Partial Public Class frmMain
 #Region "Form Events"
 
 	Private Sub mnuExit_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuExit.Click, cmExit.Click
-		' Errors are not raised; a failing statement is skipped and the handler goes on.
 		On Error Resume Next
 
 		Me.Close()

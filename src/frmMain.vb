@@ -3,11 +3,6 @@ Imports System.ComponentModel
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Designer half of the main window; the other half of this partial class holds the behaviour.
-    ''' InitializeComponent must run first, because every WithEvents field below is Nothing until it
-    ''' creates the control, and Handles clauses only take effect once a field holds an object.
-    ''' </summary>
     <System.Diagnostics.DebuggerNonUserCode()> _
     Public Sub New()
         InitializeComponent()
@@ -16,12 +11,7 @@ Partial Public Class frmMain
     'Form 重写 Dispose，以清理组件列表。
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
-        ' The Finally makes the base Dispose run even if disposing the container throws, so the
-        ' window handle is still released.
         Try
-            ' Managed components are touched only when disposing is True; on the finalizer path
-            ' they may already be gone. components stays Nothing when the designer placed nothing
-            ' in the container, hence the check.
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
@@ -33,11 +23,6 @@ Partial Public Class frmMain
     'Windows 窗体设计器所必需的
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' WithEvents lets handlers bind with Handles; assigning a new object to one of these fields
-    ''' moves those bindings to it. Friend makes every control reachable from anywhere in the
-    ''' assembly.
-    ''' </summary>
     Friend WithEvents mnuMain As System.Windows.Forms.MenuStrip
     Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuEdit As System.Windows.Forms.ToolStripMenuItem
@@ -132,9 +117,5 @@ Partial Public Class frmMain
     Friend WithEvents mnuMailto As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuUpdate As System.Windows.Forms.ToolStripMenuItem
 
-    ''' <summary>
-    ''' Dim at class level makes this Private. A Boolean field starts as False, so it reads True
-    ''' only after code in this class sets it.
-    ''' </summary>
     Dim IsFirstRun As Boolean                               '首次执行即为 True 
 End Class
