@@ -99,8 +99,8 @@ Public Class frmImportPreview
         End If
         Select Case e.KeyCode
             Case Keys.Delete
-                Dim li As ListView.SelectedListViewItemCollection = lvAccounts.SelectedItems
-                If li.Count > 0 Then
+                Dim Sel As ListView.SelectedListViewItemCollection = lvAccounts.SelectedItems
+                If Sel.Count > 0 Then
                     ' Delete reuses the menu handler, so it asks for the same confirmation.
                     cmRemoveAccount_Click(sender, e)
                 End If
